@@ -63,4 +63,31 @@ Partial Module CreateAddingfile
 
     End Function
 
+    ''' <summary>
+    ''' The XDD default of the table entry with that hex index and subindex, read from Val by its type.
+    ''' </summary>
+    Public Function ValTypeSelect(ByVal Index As String, ByVal SubIndex As String, ByVal Type As Integer)
+        For Each Obj In ParameterLibrary.CAN_OBJECTS
+            If Hex(Obj.Index) = Index And Obj.SubIndex = Convert.ToInt32(SubIndex, 16) Then
+                Select Case Type
+                    Case 0
+                        Return Obj.Val.SBytev0
+                    Case 1
+                        Return Obj.Val.Bytev0
+                    Case 2
+                        Return Obj.Val.Shortv
+                    Case 3
+                        Return Obj.Val.UShortv
+                    Case 4
+                        Return Obj.Val.Intv
+                    Case 5
+                        Return Obj.Val.UIntv
+                    Case 6
+                        Return Obj.Val.Floatv
+                End Select
+            End If
+        Next
+        Return 0
+    End Function
+
 End Module

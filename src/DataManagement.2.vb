@@ -313,7 +313,7 @@ Partial Module DataManagement
                     End If
 
                     If Form1.SearchAllOn = True Or Form1.SearchOn = True Then 'SPECIAL FUNCTION ONLY FOR CONNCHECK
-                        ReDim Preserve Form1.AddressArchives(Form1.AddressArchives.Length - 1)
+                        ReDim Preserve Form1.AddressArchives(Form1.AddressArchives.Length)
                         ' The replying address is parsed from the first byte and stored in the
                         ' last slot of AddressArchives.
                         Dim AddressArchives1 As Integer = Convert.ToInt32(CommandFunction, 16)
@@ -492,7 +492,7 @@ Partial Module DataManagement
                         ElseIf timeco = "" And (Form1.ChangeAddrPhaseCAN = 3 Or Form1.ChangeAddrPhaseCAN = 6) Then
                             If CType(Payload, Integer) = Form1.AddressNewSetted Then
                                 Form1.NewAddressAssigned = True
-                                Form1.BaudAssOkPhase = True
+                                Form1.AddressAssOkPhase = True
 
                             End If
                         End If

@@ -176,7 +176,7 @@ Partial Public Class Form1
     Public Shared OPcode As Integer
 
 
-    Public Shared firsTimeHere As Boolean
+    Public Shared firsTimeHere As Boolean = True
 
     ''' <summary>
     ''' TimeTot and TimeStampDh are Nothing until assigned, so the same rule holds: &amp;

@@ -214,8 +214,8 @@ Partial Public Class Oscilloscope
                         ' The pixel is converted through this channel's own axis, so the label
                         ' reads in that channel's units rather than axis 0's. Form1.AxisContain
                         ' must hold an item at each YAxisIndex used here.
-                        Dim upp As Double = Form1.AxisContain.Item(0).Dims.UnitsPerPx
-                        Dim Value As Double = Form1.AxisContain.Item(0).Dims.GetUnit(ypix1)
+                        Dim upp As Double = Form1.AxisContain(0).Dims.UnitsPerPx
+                        Dim Value As Double = Form1.AxisContain(0).Dims.GetUnit(ypix1)
                         LineX.Y = Value
 
                         ' A value of exactly 0 makes the horizontal line transparent.
@@ -231,8 +231,8 @@ Partial Public Class Oscilloscope
                         LineY.YAxisIndex = 2
                         LineX.YAxisIndex = 2
 
-                        Dim upp As Double = Form1.AxisContain.Item(2).Dims.UnitsPerPx
-                        Dim Value As Double = Form1.AxisContain.Item(2).Dims.GetUnit(ypix1)
+                        Dim upp As Double = Form1.AxisContain(2).Dims.UnitsPerPx
+                        Dim Value As Double = Form1.AxisContain(2).Dims.GetUnit(ypix1)
                         LineX.Y = Value
 
                         If LineX.Y = 0 Then
@@ -247,8 +247,8 @@ Partial Public Class Oscilloscope
                         LineY.YAxisIndex = 3
                         LineX.YAxisIndex = 3
 
-                        Dim upp As Double = Form1.AxisContain.Item(3).Dims.UnitsPerPx
-                        Dim Value As Double = Form1.AxisContain.Item(3).Dims.GetUnit(ypix1)
+                        Dim upp As Double = Form1.AxisContain(3).Dims.UnitsPerPx
+                        Dim Value As Double = Form1.AxisContain(3).Dims.GetUnit(ypix1)
                         LineX.Y = Value
 
                         If LineX.Y = 0 Then
@@ -264,8 +264,8 @@ Partial Public Class Oscilloscope
                         LineX.YAxisIndex = 4
 
 
-                        Dim upp As Double = Form1.AxisContain.Item(4).Dims.UnitsPerPx
-                        Dim Value As Double = Form1.AxisContain.Item(4).Dims.GetUnit(ypix1)
+                        Dim upp As Double = Form1.AxisContain(4).Dims.UnitsPerPx
+                        Dim Value As Double = Form1.AxisContain(4).Dims.GetUnit(ypix1)
                         LineX.Y = Value
 
                         If LineX.Y = 0 Then

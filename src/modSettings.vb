@@ -97,12 +97,12 @@ Module modSettings
                                         ' matching the two key forms SaveValues writes.
                                         If Form1.CoilParametersPanes(i).Name & "_check" = myObject Then
                                             Form1.CoilParametersPanes(i).RemoveEventCoil()
-                                            Form1.CoilParametersPanes(i).Value(, Prop)
+                                            Form1.CoilParametersPanes(i).Value(Form1.CoilParametersPanes(i), Prop)
                                             Form1.CoilParametersPanes(i).AddEventCoil()
                                             Exit For
                                         ElseIf Form1.CoilParametersPanes(i).Name = myObject Then
                                             Form1.CoilParametersPanes(i).RemoveEventCoil()
-                                            Form1.CoilParametersPanes(i).Value(, Prop)
+                                            Form1.CoilParametersPanes(i).Value(Form1.CoilParametersPanes(i), Prop)
                                             Form1.CoilParametersPanes(i).AddEventCoil()
                                             Exit For
                                         End If

@@ -1,0 +1,85 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Starts the program once as its own start does (My.Application with Form1 as the main form) on
+''' one UI thread, runs each test's steps on that thread from a timer of its message loop, and
+''' answers the message boxes the program shows, keeping their texts.
+''' </summary>
+Public Module App
+    Public Messages As New List(Of String)
+    Public Answer As DialogResult = DialogResult.Yes
+    Private UiThread As Thread
+    Private Pending As New ConcurrentQueue(Of Action)
+    Private Busy As Boolean
+
+    Public ReadOnly Property Main As Form1
+        Get
+            Return Application.OpenForms.OfType(Of Form1)().FirstOrDefault()
+        End Get
+    End Property
+
+    Public Sub Start()
+        If UiThread IsNot Nothing Then Return
+        UiThread = New Thread(Sub()
+                                  Dim Worker As New System.Windows.Forms.Timer With {.Interval = 20}
+                                  AddHandler Worker.Tick, AddressOf Work
+                                  Worker.Start()
+                                  Global.PrileNo.My.MyProject.Application.Run(New String() {})
+                              End Sub)
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.IsBackground = True
+        UiThread.Start()
+        Do Until Main IsNot Nothing AndAlso Main.Visible
+            Thread.Sleep(50)
+        Loop
+    End Sub
+
+    ''' <summary>Runs the steps on the program's UI thread and waits for them.</summary>
+    Public Sub Run(Steps As Action)
+        Start()
+        Dim Done As New ManualResetEventSlim
+        Dim Failure As Exception = Nothing
+        Pending.Enqueue(Sub()
+                            Try
+                                Steps()
+                            Catch ex As Exception
+                                Failure = ex
+                            End Try
+                            Done.Set()
+                        End Sub)
+        Done.Wait()
+        If Failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Failure).Throw()
+    End Sub
+
+    Public Function Run(Of T)(Steps As Func(Of T)) As T
+        Dim Result As T
+        Run(Sub() Result = Steps())
+        Return Result
+    End Function
+
+    ''' <summary>Clicks a control as the user does, also when its pane is hidden.</summary>
+    Public Sub Click(Target As Object)
+        Dim OnClick = Target.GetType().GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic)
+        OnClick.Invoke(Target, {EventArgs.Empty})
+    End Sub
+
+    Private Sub Work(sender As Object, e As EventArgs)
+        For Each Shown As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Shown.GetType().Name = "MessageBoxForm" Then
+                Messages.Add(Shown.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Shown))
+                Shown.DialogResult = Answer
+            End If
+        Next
+        If Busy Then Return
+        Busy = True
+        Dim Steps As Action = Nothing
+        While Pending.TryDequeue(Steps)
+            Steps()
+        End While
+        Busy = False
+    End Sub
+End Module
