@@ -55,12 +55,6 @@ Partial Public Class Form1
 
                 End With
 
-                ' Hiding the placeholder panel also hides the pane just put into it, until that
-                ' panel is shown again.
-                If Not (Position Is Nothing) Then
-                    Position.visible = False
-                End If
-
             ElseIf EmcyCode.mode = "Combo" Then
                 CountOutputs = CountOutputs + 1
                 Dim PanelName As String = "P" & PositionNumber
@@ -101,10 +95,6 @@ Partial Public Class Form1
 
                 End With
 
-                If Not (Position Is Nothing) Then
-                    Position.visible = False
-                End If
-
             ElseIf EmcyCode.mode = "Coil" Then
                 CountCoils = CountCoils + 1
                 Dim PanelName As String = "P" & PositionNumber
@@ -134,10 +124,6 @@ Partial Public Class Form1
                     .Visible = True
 
                 End With
-
-                If Not (Position Is Nothing) Then
-                    Position.visible = False
-                End If
             End If
 
 

@@ -125,6 +125,7 @@ Partial Public Class Form1
 
             ' At least two uppercase hex digits: 1 gives "01", 17 gives "11". Values above 255
             ' give more digits and lengthen every frame built from it.
+            AddressDecimal = NodeIDModbus.Value
             AddressHex = $"{AddressDecimal:X2}"
 
             ' An already open port skips configuration and all start-up reads; only the label and

@@ -22,7 +22,7 @@ Partial Public Class Form1
         ParamModbusHold = ""
         ParamModbusInput = ""
         ParamModbusCoil = ""
-        Softwareversion.Text = Application.ProductVersion
+        Softwareversion.Text = My.Application.Info.Version.ToString()
 
         ParameterLibrary.CreateObjects()
         ReDim ParamTable(ParameterLibrary.CAN_OBJECTS.Length - 1, 1)

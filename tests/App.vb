@@ -12,6 +12,9 @@ Imports System.Threading
 Public Module App
     Public Messages As New List(Of String)
     Public Answer As DialogResult = DialogResult.Yes
+    Public ReadOnly ModbusPortName As String = If(Environment.GetEnvironmentVariable("PRILENO_MODBUS_PORT"), "/dev/ttyACM0")
+    Public ReadOnly CANPortName As String = If(Environment.GetEnvironmentVariable("PRILENO_CAN_PORT"), "/dev/ttyACM1")
+    Public ReadOnly DriveLog As String = If(Environment.GetEnvironmentVariable("PRILENO_CABLE_DIR"), "/tmp/prileno-cable") & "/drive.log"
     Private UiThread As Thread
     Private Pending As New ConcurrentQueue(Of Action)
     Private Busy As Boolean
@@ -59,6 +62,39 @@ Public Module App
         Dim Result As T
         Run(Sub() Result = Steps())
         Return Result
+    End Function
+
+    ''' <summary>Connects over Modbus to the node from the Connection pane, closing CAN first.</summary>
+    Public Sub UseModbus(Optional Node As Integer = 1)
+        Run(Sub()
+                If Main.ConnCAN Then Click(Main.DisconnectCAN)
+                If Main.ConnModbus AndAlso Main.AddressDecimal = Node Then Return
+                If Main.ConnModbus Then Click(Main.DisconnectModbus)
+                Main.NodeIDModbus.Value = Node
+                Main.COMportModbus.SelectedItem = ModbusPortName
+                Click(Main.ConnectModbus)
+            End Sub)
+    End Sub
+
+    ''' <summary>Connects over CAN to the node from the Connection pane, closing Modbus first.</summary>
+    Public Sub UseCAN(Optional Node As Integer = 1)
+        Run(Sub()
+                If Main.ConnModbus Then Click(Main.DisconnectModbus)
+                If Main.ConnCAN AndAlso Main.AddressDecimal = Node Then Return
+                If Main.ConnCAN Then Click(Main.DisconnectCAN)
+                Main.NodeIDCAN.Value = Node
+                Main.COMPortCAN.SelectedItem = CANPortName
+                Click(Main.ConnectCAN)
+            End Sub)
+    End Sub
+
+    ''' <summary>The stand-in's log lines written since the given count of lines.</summary>
+    Public Function DriveLogSince(Lines As Integer) As String()
+        Return IO.File.ReadAllLines(DriveLog).Skip(Lines).ToArray()
+    End Function
+
+    Public Function DriveLogLines() As Integer
+        Return IO.File.ReadAllLines(DriveLog).Length
     End Function
 
     ''' <summary>Clicks a control as the user does, also when its pane is hidden.</summary>
