@@ -9,7 +9,7 @@ export MONO_IOMAP=all MONO_CONFIG=/tmp/prileno-mono.config
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 results=${PRILENO_CABLE_DIR:-/tmp/prileno-cable}/tests.xml
 rm -f "$results"
-xvfb-run -a -s "-screen 0 2560x1300x24" mono "$runner" tests/bin/Debug/net48/PrileNo.Tests.dll -noshadow -noappdomain -xml "$results"
+xvfb-run -a -s "-screen 0 2560x1300x24" mono "$runner" tests/bin/Debug/net48/PrileNo.Tests.dll -noshadow -noappdomain -xml "$results" "$@"
 bash stubs/cable.sh stop
 python3 - "$results" <<'PY'
 import xml.etree.ElementTree as ET, sys
