@@ -31,6 +31,10 @@ Public Module App
                                   Dim Worker As New System.Windows.Forms.Timer With {.Interval = 20}
                                   AddHandler Worker.Tick, AddressOf Work
                                   Worker.Start()
+                                  ' Mono fires no timer again while its Tick runs, so the boxes get a timer of their own.
+                                  Dim Answerer As New System.Windows.Forms.Timer With {.Interval = 50}
+                                  AddHandler Answerer.Tick, AddressOf AnswerMessageBoxes
+                                  Answerer.Start()
                                   Global.PrileNo.My.MyProject.Application.Run(New String() {})
                               End Sub)
         UiThread.SetApartmentState(ApartmentState.STA)
@@ -103,13 +107,16 @@ Public Module App
         OnClick.Invoke(Target, {EventArgs.Empty})
     End Sub
 
-    Private Sub Work(sender As Object, e As EventArgs)
+    Private Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
         For Each Shown As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Shown.GetType().Name = "MessageBoxForm" Then
                 Messages.Add(Shown.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Shown))
                 Shown.DialogResult = Answer
             End If
         Next
+    End Sub
+
+    Private Sub Work(sender As Object, e As EventArgs)
         If Busy Then Return
         Busy = True
         Dim Steps As Action = Nothing

@@ -24,4 +24,49 @@ Public Class StartTests
         Assert.Equal(New Byte() {&H1, &H3, &H0, &H0, &H0, &H2, &HC4, &HB}, Frame)
     End Sub
 
+    <Fact>
+    Public Sub StartCreatesPortsBuffersAndParameterPanes()
+        Run(Sub()
+                Assert.NotNull(Main.ModbusPort)
+                Assert.NotNull(Main.CANPort)
+                Assert.Equal(4, Main.BaudrateModbus.Items.Count)
+                Assert.Equal(9, Main.BaudRateBox.Items.Count)
+                Assert.Equal(4, Form1.CHParam.Length)
+                Assert.Equal("0123456789ABCDEF", Form1.LookUpTable)
+                Assert.True(Form1.RXArray.Length >= 2 * 256)
+                Assert.Equal(800, Form1.ParamTableModbus.GetUpperBound(0))
+                Dim ControlWord = Main.TextboxParametersPanes(45)
+                Assert.Equal("Control word", ControlWord.NameinList.Text)
+                Dim Entry = ParameterLibrary.CAN_OBJECTS.First(Function(o) o.Name = "Control word")
+                Assert.Equal("P" & Entry.Position, ControlWord.Parent.Name)
+                Assert.Equal("Errorcode8state", Main.TextboxParametersPanes(194).Name)
+                Assert.Equal("CModbusbaudrate", Main.ComboParametersPanes(25).Name)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingAsksForConfirmationAndNoKeepsTheWindow()
+        Run(Sub()
+                App.Messages.Clear()
+                App.Answer = DialogResult.No
+                Main.Close()
+                App.Answer = DialogResult.Yes
+                Assert.Contains("Do you really want to close the window?", App.Messages)
+                Assert.True(Main.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ResetErrorLampPulsesBit13OfObject2018AndGoesOff()
+        UseCAN()
+        Dim Before = DriveLogLines()
+        Run(Sub()
+                Dim Lamp As CoilParameter = Main.SearchObj("Reset error", "StatePane")
+                Click(Lamp.CoilValue)
+                Assert.Equal("0", Lamp.GetValue())
+            End Sub)
+        Dim Writes = DriveLogSince(Before).Where(Function(l) l.Contains("t6018") AndAlso l.Contains("2B1820")).ToArray()
+        Assert.True(Writes.Length >= 2, String.Join(vbLf, DriveLogSince(Before)))
+    End Sub
+
 End Class
