@@ -560,14 +560,18 @@ Partial Public Module CreateAddingfile
                         ' 0x9 is the record object type, while the 7 stored in row 2 marks a plain
                         ' variable.
                         EDS = EDS & "ObjectType=0x9" & vbNewLine & vbNewLine
-                        EDS = EDS & "[" & List(0, i) & "sub0]" & vbNewLine
-                        EDS = EDS & "ParameterName=taurus_max_entry_obj" & List(0, i) & vbNewLine
-                        EDS = EDS & "ObjectType=" & List(2, i) & vbNewLine
-                        ' Type 5 is UNSIGNED8, which holds the sub0 entry count.
-                        EDS = EDS & "DataType=5" & vbNewLine
-                        EDS = EDS & "AccessType=RO" & vbNewLine
-                        EDS = EDS & "DefaultValue=" & Removed2 + 1 & vbNewLine
-                        EDS = EDS & "PDOMapping=" & List(6, i) & vbNewLine & vbNewLine
+                        ' A group whose first entry is itself at subindex 0 gets that entry as its
+                        ' sub0 below, not a second sub0 section.
+                        If List(7, i) <> 0 Then
+                            EDS = EDS & "[" & List(0, i) & "sub0]" & vbNewLine
+                            EDS = EDS & "ParameterName=taurus_max_entry_obj" & List(0, i) & vbNewLine
+                            EDS = EDS & "ObjectType=" & List(2, i) & vbNewLine
+                            ' Type 5 is UNSIGNED8, which holds the sub0 entry count.
+                            EDS = EDS & "DataType=5" & vbNewLine
+                            EDS = EDS & "AccessType=RO" & vbNewLine
+                            EDS = EDS & "DefaultValue=" & Removed2 + 1 & vbNewLine
+                            EDS = EDS & "PDOMapping=" & List(6, i) & vbNewLine & vbNewLine
+                        End If
                         Add = False
                     Else
                         If Not Have2018ADD Then

@@ -3405,15 +3405,13 @@ Partial Public Module CreateAddingfile
         VariablesMatrix(8, RowMax) = "1"
 
         RowMax = RowMax + 1
-        ' These three rows have subindex "1" and size "0". The loop writes nothing for any
-        ' subindex-1 row, so none of them adds a section to the output.
         VariablesMatrix(0, RowMax) = "Quick_stop_option_code"
         VariablesMatrix(1, RowMax) = "RW"
         VariablesMatrix(2, RowMax) = "7"
         VariablesMatrix(3, RowMax) = "3"
         VariablesMatrix(4, RowMax) = "0"
         VariablesMatrix(5, RowMax) = "605A"
-        VariablesMatrix(6, RowMax) = "1"
+        VariablesMatrix(6, RowMax) = "0"
         VariablesMatrix(7, RowMax) = "0"
         VariablesMatrix(8, RowMax) = "1"
 
@@ -3424,7 +3422,7 @@ Partial Public Module CreateAddingfile
         VariablesMatrix(3, RowMax) = "3"
         VariablesMatrix(4, RowMax) = "0"
         VariablesMatrix(5, RowMax) = "605D"
-        VariablesMatrix(6, RowMax) = "1"
+        VariablesMatrix(6, RowMax) = "0"
         VariablesMatrix(7, RowMax) = "0"
         VariablesMatrix(8, RowMax) = "1"
 
@@ -3435,7 +3433,7 @@ Partial Public Module CreateAddingfile
         VariablesMatrix(3, RowMax) = "3"
         VariablesMatrix(4, RowMax) = "0"
         VariablesMatrix(5, RowMax) = "605E"
-        VariablesMatrix(6, RowMax) = "1"
+        VariablesMatrix(6, RowMax) = "0"
         VariablesMatrix(7, RowMax) = "0"
         VariablesMatrix(8, RowMax) = "1"
 

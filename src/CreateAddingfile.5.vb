@@ -428,7 +428,7 @@ Partial Public Module CreateAddingfile
             Case 3
                 ' Part 3 repeats the sorting and grouping of part 1 on its own arrays, so both
                 ' parts walk the objects in the same order.
-                Fil = Fil & "<CANopenObjectList>" & vbCrLf & vbTab
+                Fil = Fil & vbTab & "<ApplicationLayers>" & vbCrLf & "<CANopenObjectList>" & vbCrLf & vbTab
                 Dim space As Boolean = False
                 Dim val(300) As String
                 Dim idx(260) As String
@@ -588,8 +588,8 @@ Partial Public Module CreateAddingfile
                     End If
                     x += 1
                 Next
-                ' This closing tag is written every time, whatever the loop left open.
-                Fil = Fil & vbTab & "</CANopenObject>" & vbCrLf
+                ' An object the loop left open is closed here.
+                If space = True Then Fil = Fil & vbTab & "</CANopenObject>" & vbCrLf
                 Fil = Fil & vbTab & "</CANopenObjectList>" & vbCrLf
                 Fil = Fil & vbTab & "<dummyUsage>" & vbCrLf
                 Fil = Fil & vbTab & vbTab & "<dummy entry=""Dummy0001=0"" />" & vbCrLf

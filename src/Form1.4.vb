@@ -34,6 +34,8 @@ Partial Public Class Form1
         objfile1.InitialDirectory = System.Environment.CurrentDirectory     ' default file path
         objfile1.Filter = "BRAROTIA configuration file (*.tmc)|*.TMC"         ' default file type setting
 
+        ' One column per name/value pair of a file: each table entry, two versions, four channels, END.
+        ReDim DataConfront(dataelements, CAN_OBJECTS.Length + 7)
         MsgBox("Select the first file to compare.")
         Try
             If objfile1.ShowDialog(Me) = DialogResult.OK Then            'show the Open file dialog

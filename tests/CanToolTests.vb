@@ -1,0 +1,85 @@
+Imports System.Threading
+
+Public Class CanToolTests
+
+    <Fact>
+    Public Sub NmtStopReachesTheNodeAsItsState()
+        UseCAN()
+        Dim Before = DriveLogLines()
+        Run(Sub()
+                Main.BroadcastNMT.Checked = False
+                Main.NodeNMT.Value = 5
+                Click(Main.EStopNMT)
+            End Sub)
+        Dim Stopped = WaitForDriveLog(Before, "CAN <- t00020205  node 5 [STOPPED]: NMT 02 -> STOPPED")
+        Run(Sub() Click(Main.EPreOperatNMT))
+        WaitForDriveLog(Before, "NMT 80 -> PRE-OPERATIONAL")
+        Assert.True(Stopped)
+    End Sub
+
+    <Fact>
+    Public Sub SyncButtonSendsOneSyncFrame()
+        UseCAN()
+        Dim Before = DriveLogLines()
+        Dim Rows As Integer = Run(Function() Main.DataGridCAN.Rows.Count)
+        Run(Sub() Click(Main.SyncButt))
+        Assert.True(WaitForDriveLog(Before, "CAN <- t0800  node 1"))
+        Run(Sub()
+                Assert.Equal(Rows + 1, Main.DataGridCAN.Rows.Count)
+                Assert.Equal("08", Main.DataGridCAN.Rows(0).Cells(1).Value)
+            End Sub)
+        Assert.Single(DriveLogSince(Before).Where(Function(Line) Line.Contains("t0800  node 1")))
+    End Sub
+
+    <Fact>
+    Public Sub ExpeditedReadOfAnotherNodeShowsItsValue()
+        UseCAN()
+        Dim Before = DriveLogLines()
+        Run(Sub()
+                Dim BootNode = BootNodePane()
+                BootNode.Value("0")
+                Main.NodeidExpedited.Value = 5
+                Assert.Equal("605", Main.TXaddr.Text)
+                Assert.Equal("585", Main.RXaddr.Text)
+                Main.IndexExp.Text = "200D"
+                Main.SubindexExp.Text = "0"
+                Main.Mexdatatype.SelectedItem = "UINT8"
+                Click(Main.ReadExped)
+                Assert.False(Form1.ExpSDOOn)
+                Assert.Equal("5", BootNode.GetValue())
+            End Sub)
+        Assert.Contains(DriveLogSince(Before), Function(Line) Line.Contains("t60584F0D200000000000  node 5"))
+    End Sub
+
+    <Fact>
+    Public Sub ModbusAssemblerConvertsAndReadsTheObjectsRegister()
+        UseModbus()
+        Dim Before = DriveLogLines()
+        Run(Sub()
+                Main.ObjSender1Modbus.SelectedItem = "Max current"
+                Main.ObjSender2Modbus.SelectedItem = "Read"
+                Click(Main.ObjSenderModbus)
+                Assert.Equal("0103004A0001", Main.FinalMessageBox1.Text)
+                Dim Waited = 0
+                Do Until Main.DataGridModbus.Rows(0).Cells(0).Value = "RX" Or Waited > 100
+                    Main.WaitertimeC(1)
+                    Waited += 1
+                Loop
+                Assert.Equal({"RX", "01", "03", "", "02", "004A"}, Main.DataGridModbus.Rows(0).Cells.Cast(Of DataGridViewCell).Take(6).Select(Function(Cell) CStr(Cell.Value)))
+            End Sub)
+        Assert.Contains(DriveLogSince(Before), Function(Line) Line.Contains("node 1: read holding 004A x1"))
+    End Sub
+
+    Private Shared Function BootNodePane() As TextboxParameter
+        Return Main.TextboxParametersPanes.First(Function(Pane) Pane IsNot Nothing AndAlso Pane.NameinList.Text = "Boot CAN node")
+    End Function
+
+    Private Shared Function WaitForDriveLog(Since As Integer, Text As String) As Boolean
+        For Tries = 1 To 50
+            If DriveLogSince(Since).Any(Function(Line) Line.Contains(Text)) Then Return True
+            Thread.Sleep(50)
+        Next
+        Return False
+    End Function
+
+End Class

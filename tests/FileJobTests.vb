@@ -1,0 +1,122 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Text.RegularExpressions
+
+Public Class FileJobTests
+    Implements IDisposable
+
+    Private ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "prileno-files-" & Guid.NewGuid().ToString("N"))).FullName
+
+    <Fact>
+    Public Sub SavedConfigurationLoadsBackIntoThePanes()
+        Dim Saved = Path.Combine(Folder, "saved.tmc")
+        Run(Sub()
+                Dim Pane = ParameterPane("Obj2025")
+                Pane.Valuebox.Text = "77"
+                modSettings.SaveValues(Saved)
+                Pane.Valuebox.Text = "5"
+                modSettings.LoadSettings(Saved)
+                Assert.Equal("77", Pane.GetValue())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ComparisonMarksTheOneParameterThatDiffers()
+        Dim First = Path.Combine(Folder, "first.tmc")
+        Dim Second = Path.Combine(Folder, "second.tmc")
+        Run(Sub()
+                Dim Pane = ParameterPane("Obj2025")
+                Pane.Valuebox.Text = "77"
+                modSettings.SaveValues(First)
+                Pane.Valuebox.Text = "55"
+                modSettings.SaveValues(Second)
+                Messages.Clear()
+                AnswerFileDialogs(First, Second)
+                Click(Main.ConfigurationComparisonToolStripMenuItem)
+            End Sub)
+        Assert.Equal("Different parameters: " & vbCrLf & vbCrLf & "Obj2025 .", Messages.Last())
+    End Sub
+
+    <Fact>
+    Public Sub EdsExportHasOneSectionPerListedObject()
+        Dim Eds = Path.Combine(Folder, "drive.eds")
+        Run(Sub()
+                AnswerFileDialogs(Eds)
+                Click(Main.CreateEds)
+            End Sub)
+        Dim Sections As New List(Of String)
+        Dim Keys As New Dictionary(Of String, Dictionary(Of String, String))
+        For Each Line In File.ReadAllLines(Eds).Select(Function(Text) Text.Trim()).Where(Function(Text) Text <> "" And Not Text.StartsWith(";"))
+            If Line.StartsWith("[") And Line.EndsWith("]") Then
+                Sections.Add(Line.Trim("["c, "]"c).ToUpper())
+                Keys(Sections.Last()) = New Dictionary(Of String, String)
+            Else
+                Assert.Contains("=", Line)
+                Keys(Sections.Last())(Line.Split("="c)(0).Trim()) = Line.Split("="c)(1).Trim()
+            End If
+        Next
+        Assert.Equal(Sections.Count, Sections.Distinct().Count)
+        Dim Listed As New List(Of String)
+        For Each Group In {"MANDATORYOBJECTS", "OPTIONALOBJECTS", "MANUFACTUREROBJECTS"}
+            For Number = 1 To CInt(Keys(Group)("SupportedObjects"))
+                Listed.Add(Keys(Group)(CStr(Number)).Substring(2).ToUpper())
+            Next
+        Next
+        Assert.Equal(Listed.Distinct().OrderBy(Function(Index) Index), Sections.Where(Function(Name) Regex.IsMatch(Name, "^[0-9A-F]{4}$")).OrderBy(Function(Index) Index))
+    End Sub
+
+    <Fact>
+    Public Sub XddExportIsWellFormedXml()
+        Dim Xdd = Path.Combine(Folder, "drive.xdd")
+        Run(Sub()
+                AnswerFileDialogs(Xdd)
+                Click(Main.CreateXdd)
+            End Sub)
+        Dim Document = XDocument.Load(Xdd)
+        Assert.NotEmpty(Document.Descendants().Where(Function(Element) Element.Name.LocalName = "CANopenObject"))
+    End Sub
+
+    <Fact>
+    Public Sub BusLogSavedAsHexHoldsTheReceivedFrames()
+        Run(Sub()
+                If Main.ConnCAN Then Click(Main.DisconnectCAN)
+            End Sub)
+        Dim Before = DriveLogLines()
+        UseCAN()
+        Dim Replies = DriveLogSince(Before).Where(Function(Line) Line.Contains("CAN -> t58")).Select(Function(Line) Line.Split(" "c)(3)).ToList()
+        Dim Log = Path.Combine(Folder, "log.txt")
+        Run(Sub() modSettings.SaveLog(Log, 1))
+        Assert.NotEmpty(Replies)
+        Dim Saved = File.ReadAllText(Log)
+        Assert.All(Replies, Sub(Frame) Assert.Contains(Frame, Saved))
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(Folder, True)
+    End Sub
+
+    Private Shared Function ParameterPane(Control As String) As TextboxParameter
+        Return Main.TextboxParametersPanes.First(Function(Pane) Pane IsNot Nothing AndAlso Pane.Name = Control)
+    End Function
+
+    ''' <summary>
+    ''' Answers the program's next file dialogs, one path each, from a timer of the UI thread: Mono's
+    ''' dialog runs in a DialogForm whose owner FileDialog holds the file name box and the Open/Save
+    ''' button.
+    ''' </summary>
+    Private Shared Sub AnswerFileDialogs(ParamArray Paths As String())
+        Dim Pending As New Queue(Of String)(Paths)
+        Dim Watcher As New System.Windows.Forms.Timer With {.Interval = 50}
+        Dim Flags = BindingFlags.Instance Or BindingFlags.NonPublic
+        AddHandler Watcher.Tick, Sub()
+                                     Dim Shown = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(Open) Open.GetType().Name = "DialogForm" AndAlso Open.Visible)
+                                     If Shown Is Nothing Then Return
+                                     Dim Dialog As FileDialog = Shown.GetType().GetField("owner", Flags).GetValue(Shown)
+                                     CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dialog), ComboBox).Text = Pending.Dequeue()
+                                     If Pending.Count = 0 Then Watcher.Stop()
+                                     CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dialog), Button).PerformClick()
+                                 End Sub
+        Watcher.Start()
+    End Sub
+
+End Class
