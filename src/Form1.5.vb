@@ -268,7 +268,9 @@ Partial Public Class Form1
             Data = DataConvert.DecimalToHexMessage(ValueExp.Text, DataType, False)
         End If
         Dim Index As String = IndexExp.Text.PadLeft(4, "0"c)
-        ExpSDOOn = True
+        ' CANDisplay maps every reply while ExpSDOOn is set, a write's 60 acknowledge too, so only a
+        ' read sets it.
+        ExpSDOOn = sender Is ReadExped
         DataManagement.CANWriteLog(TXaddr.Text & "8" & Command & Mid(Index, 3, 2) & Mid(Index, 1, 2) & SubindexExp.Text.PadLeft(2, "0"c) & Data)
         WaitertimeD(3)
         ExpSDOOn = False

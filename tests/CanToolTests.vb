@@ -52,6 +52,24 @@ Public Class CanToolTests
     End Sub
 
     <Fact>
+    Public Sub ExpeditedWriteStoresTheValueAndItsAcknowledgeSetsNoPane()
+        UseCAN()
+        Dim Before = DriveLogLines()
+        Run(Sub()
+                Dim Pane = Main.TextboxParametersPanes.First(Function(Shown) Shown IsNot Nothing AndAlso Shown.Name = "Obj2025")
+                Pane.Value("9")
+                Main.NodeidExpedited.Value = 1
+                Main.IndexExp.Text = "2025"
+                Main.SubindexExp.Text = "0"
+                Main.Mexdatatype.SelectedItem = "UINT16"
+                Main.ValueExp.Text = "1234"
+                Click(Main.WriteExped)
+                Assert.Equal("9", Pane.GetValue())
+            End Sub)
+        Assert.Contains(DriveLogSince(Before), Function(Line) Line.Contains("node 1 [PRE-OPERATIONAL]: write 2025/00 = D2 04"))
+    End Sub
+
+    <Fact>
     Public Sub ModbusAssemblerConvertsAndReadsTheObjectsRegister()
         UseModbus()
         Dim Before = DriveLogLines()
