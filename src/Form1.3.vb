@@ -365,6 +365,7 @@ Partial Public Class Form1
             CANPort.RtsEnable = True
             CANPort.DtrEnable = True
             ConnCAN = False
+            Connection.Text = "Disconnected"
         End If
         CANPort.Dispose()
 
@@ -373,6 +374,7 @@ Partial Public Class Form1
     Public Sub ClosePortCAN() 'Close CAN protocol's port
         ConnCAN = False
         If CANPort.IsOpen Then 'if port open
+            CANPort.Write("C" & vbCr)
             CANPort.Close() 'close
         End If
 
