@@ -147,7 +147,7 @@ Partial Public Class Form1
                         '**************************************************************************
                         If ChangeAddrPhaseCAN = 1 Then
                             Do
-                                ModbusWriteLog(ModbusWriteCRCalc(AddressHex + "10" + ChngAddrString + "000E"))
+                                ModbusWriteLog(ModbusWriteCRCalc(AddressHex + "10" + ChngAddrString + "000B"))
 
                                 System.Threading.Thread.Sleep(100)
                                 WaitertimeC(3)
@@ -177,9 +177,7 @@ Partial Public Class Form1
                         '**************************************************************************
                         If ChangeAddrPhaseCAN = 3 Then
                             Do
-                                ' The check step sends a read of "CANbitrate" even on the Modbus
-                                ' path.
-                                OneObjSender("CANbitrate", "read", Nothing, False)
+                                OneObjSender("Modbusaddress", "read", Nothing, False)
                                 System.Threading.Thread.Sleep(100)
                                 WaitertimeC(3)
                                 seeTime(False)

@@ -223,6 +223,8 @@ Public Class Drive
         Dim key = If(sel = &HB, &H200D00, If(sel = &HE, &H206800, 0))
         If key = 0 Then Return $"selector {sel:X} unknown, nothing changed"
         OD(key) = W(v, If(sel = &HB, 1, 2)) : SavedOD(key) = OD(key).Clone()
+        Dim view = If(sel = &HB, &H1B9, &H1C7)                  ' Modbus views: Modbus address (table 442), CAN bit rate (456)
+        HR(view) = v : SavedHR(view) = v
         Return $"{If(sel = &HB, "node id", "CAN bit rate code")} {v} stored, active after reset"
     End Function
 
