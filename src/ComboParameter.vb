@@ -1266,7 +1266,7 @@ Public Class ComboParameter
             ' three.
             ChangeHighlightColor(1)
 
-            If Form1.ReadAllOn = False Or Form1.IsLoadingfile = False Then
+            If Form1.ReadAllOn = False And Form1.IsLoadingfile = False Then
                 Dim sendvalue As String = SendComboValue()
                 If NameinList.Text = "Modbus parity" Or NameinList.Text = "Parity" Then
                     ' Both parity labels are written under the single name "Parity".

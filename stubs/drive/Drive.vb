@@ -5,9 +5,10 @@
 ' views of the same registers (addresses below are wire addresses = the table's ModbusAddr - 1).
 
 Public Class Drive
-    ' Holding registers: control word, mode of operation, target velocity (2), target torque,
-    ' target position (2). Input registers: torque, DC link mV (2), position (2), velocity (2), Irms.
-    Const HR_CW = 155, HR_MODE = 156, HR_TVEL = 157, HR_TTRQ = 269, HR_TPOS = 278
+    ' Holding registers: control word, mode of operation, target velocity (2), digital inputs (high
+    ' word of 60FD), target torque, target position (2). Input registers: torque, DC link mV (2),
+    ' position (2), velocity (2), Irms.
+    Const HR_CW = 155, HR_MODE = 156, HR_TVEL = 157, HR_DI = 159, HR_TTRQ = 269, HR_TPOS = 278
     Const IR_TRQ = 115, IR_DCL = 118, IR_POS = 120, IR_VEL = 123, IR_IRMS = 125
     Const INC = 4096.0, MAXRPM = 6000.0, ACC = 3000.0, POLES = 4    ' inc/rev, rpm, rpm/s, pole pairs
 
@@ -27,11 +28,11 @@ Public Class Drive
         Id = nodeId
         For a = 0 To 499 : HR(a) = a : Next                   ' a parameter set whose blocks all differ
         For Each a In {2, HR_CW, HR_TVEL, HR_TVEL + 1, HR_TTRQ, HR_TPOS, HR_TPOS + 1, 41, 42} : HR(a) = 0 : Next
-        HR(0) = &H201 : HR(1) = &H3736 : HR(HR_MODE) = 3      ' scope CH1..CH4: Current U, V, speed, position
+        HR(0) = &H201 : HR(1) = &H3736 : HR(HR_MODE) = 3 : HR(HR_DI) = 1   ' scope: Current U, V, speed, position; DI1 on
         Dim seed = New Long() {&H100000, &H20192, 4, &H101700, 0, 2, &H101601, 0, 4, &H101602, 0, 4,   ' key, value, bytes
             &H101800, 4, 1, &H101801, &H4C5250, 4, &H101802, &H402, 4, &H101803, &H105, 4, &H101804, 1000 + nodeId, 4,
             &H200D00, nodeId, 1, &H206800, 5, 2, &H201500, 0, 2, &H201600, 0, 2, &H201700, 0, 4,
-            &H201800, 0, 2, &H201900, 0, 2, &H205000, 0, 2, &H60FD00, &H10000, 4}
+            &H201800, 0, 2, &H201900, 0, 2, &H205000, 0, 2}
         For i = 0 To seed.Length - 1 Step 3
             OD(CInt(seed(i))) = W(seed(i + 1), CInt(seed(i + 2)))
         Next
@@ -340,6 +341,9 @@ Public Class Drive
         Select Case d(0) >> 5
             Case 2
                 Dim v = GetObj(ix, sb)
+                If v Is Nothing AndAlso (ix >> 8 = &H20 Or (ix >= &H6000 And ix <= &H64FF)) Then   ' the drive's parameters: 0 until written
+                    v = New Byte(If((d(0) And 3) = 3, 3 - ((d(0) >> 2) And 3), 3)) {} : OD(ix << 8 Or sb) = v
+                End If
                 If v Is Nothing Then
                     abort = &H6020000 : note = $"read {ix:X4}/{sb:X2}: no such object"
                 Else
@@ -374,6 +378,7 @@ Public Class Drive
         If sb = 0 Then
             Select Case ix
                 Case &H6040 : Return W(HR(HR_CW), 2)
+                Case &H60FD : Return W(CLng(HR(HR_DI)) << 16, 4)
                 Case &H6041 : Return W(StatusWord(), 2)
                 Case &H6060 : Return W(HR(HR_MODE), 1)
                 Case &H60FF : Return W(U32(HR, HR_TVEL), 4)
@@ -404,6 +409,7 @@ Public Class Drive
         If sb = 0 Then
             Select Case ix
                 Case &H6040 : HR(HR_CW) = v And &HFFFF : Return 0
+                Case &H60FD : HR(HR_DI) = (v >> 16) And &HFFFF : Return 0
                 Case &H6060 : HR(HR_MODE) = If((v And &HFF) > 127, (v And &HFF) Or &HFF00, v And &HFF) : Return 0
                 Case &H60FF : Put32(HR, HR_TVEL, v) : Return 0
                 Case &H6071 : HR(HR_TTRQ) = v And &HFFFF : Return 0
