@@ -17,7 +17,7 @@ Public Class ParameterJobTests
         Dim Bytes = Reply.Substring(Reply.IndexOf("MB  -> ") + 7).Split(" "c).Select(Function(Hex) Convert.ToInt32(Hex, 16)).ToArray()
         Run(Sub()
                 Assert.Equal(CStr(Bytes(3 + 2 * &H49) * 256 + Bytes(4 + 2 * &H49)), Pane("Max torque").GetValue())
-                Assert.DoesNotContain(Messages, Function(Text) Text.Contains("Error on reading"))
+                Assert.DoesNotContain(Messages, Function(Text) Text.Contains("Error"))
             End Sub)
         ' Filling the list panes writes nothing back to the drive.
         Assert.DoesNotContain(Lines, Function(Line) Line.Contains(": write"))
@@ -60,12 +60,12 @@ Public Class ParameterJobTests
         UseModbus()
         Dim Before = DriveLogLines()
         Run(Sub()
-                Dim Box = Pane("Max current").Valuebox
+                Dim Box = Pane("Following error time out").Valuebox
                 Box.Text = "321"
                 Box.GetType().GetMethod("OnKeyPress", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Box, {New KeyPressEventArgs(ChrW(13))})
             End Sub)
-        ' Max current is register 75, wire address 0x4A; 321 = 0x0141.
-        Assert.Contains(DriveLogSince(Before), Function(Line) Line.Contains("node 1: write holding 004A x1 = 01 41"))
+        ' Following error time out is register 90, wire address 0x59; 321 = 0x0141.
+        Assert.Contains(DriveLogSince(Before), Function(Line) Line.Contains("node 1: write holding 0059 x1 = 01 41"))
     End Sub
 
     <Fact>

@@ -29,6 +29,8 @@ Public Class Drive
         For a = 0 To 499 : HR(a) = a : Next                   ' a parameter set whose blocks all differ
         For Each a In {2, HR_CW, HR_TVEL, HR_TVEL + 1, HR_TTRQ, HR_TPOS, HR_TPOS + 1, 41, 42} : HR(a) = 0 : Next
         HR(0) = &H201 : HR(1) = &H3736 : HR(HR_MODE) = 3 : HR(HR_DI) = 1   ' scope: Current U, V, speed, position; DI1 on
+        For Each a In {68, 200, 251, 252, 313, 314} : HR(a) = 1 : Next   ' list parameters take codes their lists know
+        HR(&H1B9) = nodeId : HR(&H1BD) = 19200 : HR(&H1BE) = 0 : HR(&H1BF) = 2 : HR(&H1C7) = 5   ' Modbus address, baud, parity, CAN rate
         Dim seed = New Long() {&H100000, &H20192, 4, &H101700, 0, 2, &H101601, 0, 4, &H101602, 0, 4,   ' key, value, bytes
             &H101800, 4, 1, &H101801, &H4C5250, 4, &H101802, &H402, 4, &H101803, &H105, 4, &H101804, 1000 + nodeId, 4,
             &H200D00, nodeId, 1, &H206800, 5, 2, &H201500, 0, 2, &H201600, 0, 2, &H201700, 0, 4,
