@@ -30,7 +30,7 @@ Public Class Drive
         For Each a In {2, HR_CW, HR_TVEL, HR_TVEL + 1, HR_TTRQ, HR_TPOS, HR_TPOS + 1, 41, 42} : HR(a) = 0 : Next
         HR(0) = &H201 : HR(1) = &H3736 : HR(HR_MODE) = 3 : HR(HR_DI) = 1   ' scope: Current U, V, speed, position; DI1 on
         For Each a In {68, 200, 251, 252, 313, 314} : HR(a) = 1 : Next   ' list parameters take codes their lists know
-        HR(&H1B9) = nodeId : HR(&H1BD) = 19200 : HR(&H1BE) = 0 : HR(&H1BF) = 2 : HR(&H1C7) = 5   ' Modbus address, baud, parity, CAN rate
+        HR(&H1B9) = nodeId : HR(&H1BD) = 19200 : HR(&H1BE) = 0 : HR(&H1BF) = 0 : HR(&H1C7) = 5   ' Modbus address, baud, parity Even, CAN rate
         Dim seed = New Long() {&H100000, &H20192, 4, &H101700, 0, 2, &H101601, 0, 4, &H101602, 0, 4,   ' key, value, bytes
             &H101800, 4, 1, &H101801, &H4C5250, 4, &H101802, &H402, 4, &H101803, &H105, 4, &H101804, 1000 + nodeId, 4,
             &H200D00, nodeId, 1, &H206800, 5, 2, &H201500, 0, 2, &H201600, 0, 2, &H201700, 0, 4,
@@ -145,6 +145,7 @@ Public Class Drive
         Put32(IR, IR_POS, CLng(Math.Round(Pos)) And &HFFFFFFFFL)
         Put32(IR, IR_VEL, CLng(Math.Round(Vel)) And &HFFFFFFFFL)
         Put32(IR, IR_IRMS, FBits(irmsA))
+        IR(111) = StatusWord() : IR(117) = If(Fault <> 0, 1, 0) : IR(127) = Fault   ' Modbus views of 6041, 2069 sub 0 and 1
         For ch = 0 To 3 : Put32(IR, 2 * ch, FBits(Sample(Source(ch), irmsA))) : Next
         Dim tw = TimeWords(OpUs())                                     ' diagnostics, Modbus view
         IR(&H67) = tw(0) : IR(&H68) = tw(1) : IR(&H69) = Starts And &HFFFF : IR(&H6A) = tw(2)
