@@ -6,8 +6,9 @@
 
 Public Class Drive
     ' Holding registers: control word, mode of operation, target velocity (2), target torque,
-    ' target position (2). Input registers: torque, DC link mV (2), position (2), velocity (2), Irms.
-    Const HR_CW = 155, HR_MODE = 156, HR_TVEL = 157, HR_TTRQ = 269, HR_TPOS = 278
+    ' target position (2), V ref setpoint (2, float). Input registers: torque, DC link mV (2),
+    ' position (2), velocity (2), Irms.
+    Const HR_CW = 155, HR_MODE = 156, HR_TVEL = 157, HR_TTRQ = 269, HR_TPOS = 278, HR_VREF = 41
     Const IR_TRQ = 115, IR_DCL = 118, IR_POS = 120, IR_VEL = 123, IR_IRMS = 125
     Const INC = 4096.0, MAXRPM = 6000.0, ACC = 3000.0, POLES = 4    ' inc/rev, rpm, rpm/s, pole pairs
 
@@ -383,6 +384,8 @@ Public Class Drive
                 Case &H606C : Return W(U32(IR, IR_VEL), 4)
                 Case &H6077 : Return W(IR(IR_TRQ), 2)
                 Case &H6079 : Return W(U32(IR, IR_DCL), 4)
+                Case &H2088 : Return W(U32(IR, IR_IRMS), 4)
+                Case &H2010 : Return W(U32(HR, HR_VREF), 4)
                 Case &H201C To &H201F : Return W(U32(IR, 2 * (ix - &H201C)), 4)
                 Case &H2020 To &H2023 : Return W(Source(ix - &H2020), 1)
                 Case &H201B : Return W(1 << StateBit(), 2)
@@ -408,6 +411,7 @@ Public Class Drive
                 Case &H60FF : Put32(HR, HR_TVEL, v) : Return 0
                 Case &H6071 : HR(HR_TTRQ) = v And &HFFFF : Return 0
                 Case &H607A : Put32(HR, HR_TPOS, v) : Return 0
+                Case &H2010 : Put32(HR, HR_VREF, v) : Return 0
                 Case &H2020 To &H2023
                     Dim ch = ix - &H2020, sh = If(ch Mod 2 = 0, 0, 8)
                     HR(ch \ 2) = (HR(ch \ 2) And Not (&HFF << sh)) Or ((v And &HFF) << sh) : Return 0
