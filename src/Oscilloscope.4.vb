@@ -419,6 +419,10 @@ Partial Public Class Oscilloscope
         Form1.OscilloUpdate.Stop()
         Form1.OscilloCalculate.Stop()
         Form1.OscilloRequest.Stop()
+        ' The last OscilloUpdate tick may have cleared the plot, so the lines are put back once for
+        ' the redraws made while stopped (tracker, channel switches, interval).
+        DataPlot1.Plot.Clear()
+        PrintNextSignal()
         StartOsc.Text = "Start"
     End Sub
     Public Sub OscilloscopeRequestData()

@@ -569,7 +569,7 @@ Partial Public Class Oscilloscope
             buff4Y(0) = 0
 
             DataPlot1.Plot.Clear()
-            DataPlot1.Plot.Render(False)
+            DataPlot1.Render(False, False)
 
         Catch ex As Exception
         End Try
