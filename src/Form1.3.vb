@@ -512,9 +512,9 @@ Partial Public Class Form1
 #End Region
 
     ''' <summary>
-    ''' Keeps only the characters of a number: digits, the first "." or "," (written as ","), one
-    ''' "e" after a digit, and a sign at the start or right after "e". Example: "-1.5e+3x" gives
-    ''' "-1,5e+3".
+    ''' Keeps only the characters of a number: digits, the first "." or "," (written as the
+    ''' culture's decimal separator), one "e" after a digit, and a sign at the start or right after
+    ''' "e". Example: "-1.5e+3x" gives "-1,5e+3" where the separator is ",".
     ''' </summary>
     Function TextController1(ByVal sender As String)
         Dim TextNumber = ""
@@ -546,7 +546,7 @@ Partial Public Class Form1
             If (ToControl = "." Or ToControl = ",") And DotZoom = False And ClosedZoom = False And ErrorZoom = False Then
 
                 DotZoom = True
-                TextNumber = TextNumber & ","
+                TextNumber = TextNumber & System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
 
             End If
 
