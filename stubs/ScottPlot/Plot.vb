@@ -1,5 +1,5 @@
 ' Stand-in for ScottPlot 4.1, written for PrileNo. It is not ScottPlot: it gives only the members
-' PrileNo calls (see /work/shared/scottplot.md) and draws plain lines with System.Drawing.
+' PrileNo calls (see the README) and draws plain lines with System.Drawing.
 Imports System.Collections.Generic
 Imports System.Drawing
 Imports System.Drawing.Drawing2D
