@@ -442,7 +442,8 @@ Partial Module DataManagement
                         ' In this mode every frame is matched against CAN_OBJECTS with no check of
                         ' the command byte. The swapped order turns Address "431C2000" into
                         ' "201C00", which is the form produced by index 0x201C, subindex 0,
-                        ' formatted as X4 and X2.
+                        ' formatted as X4 and X2. The coil words 2018, 2019 and 201B are mapped
+                        ' bit by bit onto their coil panes, as in the branch below.
                         If Form1.ExpSDOOn = True Then
                             Dim AddressCh As String = ""
                             Dim ValueofAdd As String = ""
@@ -450,8 +451,13 @@ Partial Module DataManagement
                                 AddressCh = $"{Oby.index:X4}{Oby.subindex:X2}"
                                 ValueofAdd = CStr(Address(4) & Address(5) & Address(2) & Address(3) & Address(6) & Address(7))
                                 If AddressCh = ValueofAdd Then
-                                    ErrorCode = HexMessageToDecimal(ValueofCH, Oby.type, "", "none")
-                                    SettoControl(Oby.name, Oby.mode, ErrorCode, "")
+                                    If Mid(Address, 3, 4) = "1820" Or Mid(Address, 3, 4) = "1920" Or Mid(Address, 3, 4) = "1B20" Then
+                                        ErrorCode = HexMessageToDecimal(ValueofCH, Oby.type, Oby.control, "none")
+                                        SettoControl(Oby.name, Oby.mode, ErrorCode, "Coil")
+                                    Else
+                                        ErrorCode = HexMessageToDecimal(ValueofCH, Oby.type, "", "none")
+                                        SettoControl(Oby.name, Oby.mode, ErrorCode, "")
+                                    End If
                                 End If
                             Next
                         Else

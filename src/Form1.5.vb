@@ -32,6 +32,7 @@ Partial Public Class Form1
         For Each Obj In ParameterLibrary.CAN_OBJECTS
             ObjSender1Modbus.Items.Add(Obj.Name)
         Next
+        ObjSender1Modbus.SelectedIndex = 0
         ObjSender2Modbus.Items.AddRange({"Read", "Write"})
 
         AddHandler FormClosing, AddressOf BrarotiaIntClosing
@@ -266,6 +267,8 @@ Partial Public Class Form1
         If sender Is WriteExped Then
             Command = {"2F", "2B", "", "23"}(Size - 1)
             Data = DataConvert.DecimalToHexMessage(ValueExp.Text, DataType, False)
+            ' If the value cannot be converted, nothing is sent.
+            If Data = "" Then Exit Sub
         End If
         Dim Index As String = IndexExp.Text.PadLeft(4, "0"c)
         ' CANDisplay maps every reply while ExpSDOOn is set, a write's 60 acknowledge too, so only a

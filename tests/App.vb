@@ -15,6 +15,8 @@ Public Module App
     Public ReadOnly ModbusPortName As String = If(Environment.GetEnvironmentVariable("PRILENO_MODBUS_PORT"), "/dev/ttyACM0")
     Public ReadOnly CANPortName As String = If(Environment.GetEnvironmentVariable("PRILENO_CAN_PORT"), "/dev/ttyACM1")
     Public ReadOnly DriveLog As String = If(Environment.GetEnvironmentVariable("PRILENO_CABLE_DIR"), "/tmp/prileno-cable") & "/drive.log"
+    ''' <summary>The Modbus message assembler's object choice as the start leaves it.</summary>
+    Public SenderChoiceAtStart As Integer
     Private UiThread As Thread
     Private Pending As New ConcurrentQueue(Of Action)
     Private Busy As Boolean
@@ -43,6 +45,7 @@ Public Module App
         Do Until Main IsNot Nothing AndAlso Main.Visible
             Thread.Sleep(50)
         Loop
+        Run(Sub() SenderChoiceAtStart = Main.ObjSender1Modbus.SelectedIndex)
     End Sub
 
     ''' <summary>Runs the steps on the program's UI thread and waits for them.</summary>

@@ -44,9 +44,15 @@ Public Class CanToolTests
                 Main.IndexExp.Text = "200D"
                 Main.SubindexExp.Text = "0"
                 Main.Mexdatatype.SelectedItem = "UINT8"
+                ' The reply must be mapped by the expedited read's own branch, while ExpSDOOn is set.
+                Dim MappedWhileExpSDOOn As Boolean
+                Dim Record As EventHandler = Sub() MappedWhileExpSDOOn = Form1.ExpSDOOn
+                AddHandler BootNode.Valuebox.TextChanged, Record
                 Click(Main.ReadExped)
+                RemoveHandler BootNode.Valuebox.TextChanged, Record
                 Assert.False(Form1.ExpSDOOn)
                 Assert.Equal("5", BootNode.GetValue())
+                Assert.True(MappedWhileExpSDOOn)
             End Sub)
         Assert.Contains(DriveLogSince(Before), Function(Line) Line.Contains("t60584F0D200000000000  node 5"))
     End Sub
@@ -67,6 +73,59 @@ Public Class CanToolTests
                 Assert.Equal("9", Pane.GetValue())
             End Sub)
         Assert.Contains(DriveLogSince(Before), Function(Line) Line.Contains("node 1 [PRE-OPERATIONAL]: write 2025/00 = D2 04"))
+    End Sub
+
+    <Fact>
+    Public Sub ExpeditedReadOfACoilWordKeepsItsLampsAndWritesNothing()
+        UseCAN()
+        Run(Sub()
+                Dim Lamp As CoilParameter = Main.SearchObj("InvertSpeedFeedback", Nothing)
+                Dim Before = DriveLogLines()
+                Lamp.Value(Lamp, "1")
+                Assert.True(WaitForDriveLog(Before, "write 2018/00"))
+                Before = DriveLogLines()
+                Main.NodeidExpedited.Value = 1
+                Main.IndexExp.Text = "2018"
+                Main.SubindexExp.Text = "0"
+                Main.Mexdatatype.SelectedItem = "UINT16"
+                Click(Main.ReadExped)
+                Dim LampAfterRead = Lamp.GetValue()
+                Dim Lines = DriveLogSince(Before)
+                Lamp.Value(Lamp, "0")
+                Assert.Equal("1", LampAfterRead)
+                Assert.Contains(Lines, Function(Line) Line.Contains("read 2018/00"))
+                Assert.DoesNotContain(Lines, Function(Line) Line.Contains("write 2018"))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ExpeditedWriteOfAnEmptyOrRejectedValueSendsNothing()
+        UseCAN()
+        Dim Before = DriveLogLines()
+        Run(Sub()
+                Main.NodeidExpedited.Value = 1
+                Main.IndexExp.Text = "2025"
+                Main.SubindexExp.Text = "0"
+                Main.Mexdatatype.SelectedItem = "UINT16"
+                For Each Typed In {"", "abc"}
+                    Main.ValueExp.Text = Typed
+                    Click(Main.WriteExped)
+                Next
+            End Sub)
+        Assert.DoesNotContain(DriveLogSince(Before), Function(Line) Line.Contains("CAN <- t601"))
+    End Sub
+
+    <Fact>
+    Public Sub FirstModbusSendWithNoObjectChosenSendsTheCustomMessage()
+        UseModbus()
+        Dim Before = DriveLogLines()
+        Run(Sub()
+                Main.ObjSender1Modbus.SelectedIndex = SenderChoiceAtStart
+                Main.AddressBox.Text = ""
+                Main.MessageCustom.Text = "010300490001"
+                Click(Main.ObjSenderModbus)
+            End Sub)
+        Assert.True(WaitForDriveLog(Before, "node 1: read holding 0049 x1"))
     End Sub
 
     <Fact>

@@ -79,12 +79,22 @@ Public Class ConnectionTests
 
     <Fact>
     Public Sub BaudRateChangeOverEachBusEndsInBaudRateChanged()
-        UseModbus()
-        Run(Sub() ChangeBaudRate(2))
-        Assert.Equal("Baud rate changed!", LastMessage())
-        UseCAN()
-        Run(Sub() ChangeBaudRate(2))
-        Assert.Equal("Baud rate changed!", LastMessage())
+        ' The drive runs at 125 kbit/s (code 5); 250 and 500 kbit/s (codes 6 and 7) are new to it.
+        Try
+            UseModbus()
+            Dim Lines = DriveLogLines()
+            Run(Sub() ChangeBaudRate(3))
+            Assert.Equal("Baud rate changed!", LastMessage())
+            Assert.True(DriveLogged(Lines, "node 1: write holding 01C5 x2 = 0C AD 00 00; CAN bit rate code 6 stored"))
+            UseCAN()
+            Lines = DriveLogLines()
+            Run(Sub() ChangeBaudRate(4))
+            Assert.Equal("Baud rate changed!", LastMessage())
+            Assert.True(DriveLogged(Lines, "write 2015/00 = AD 0C; CAN bit rate code 7 stored"))
+        Finally
+            UseCAN()
+            Run(Sub() ChangeBaudRate(2))
+        End Try
     End Sub
 
     <Fact>

@@ -8,16 +8,30 @@ Public Class FileJobTests
     Private ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "prileno-files-" & Guid.NewGuid().ToString("N"))).FullName
 
     <Fact>
-    Public Sub SavedConfigurationLoadsBackIntoThePanes()
-        Dim Saved = Path.Combine(Folder, "saved.tmc")
+    Public Sub SavedConfigurationLoadsBackIntoThePanesAndWritesNothingToTheDrive()
+        Dim Saved = Path.Combine(Folder, "saved.TMC")
+        UseModbus()
+        Dim Before = 0
         Run(Sub()
                 Dim Pane = ParameterPane("Obj2025")
+                Dim Lamp As CoilParameter = Main.SearchObj("InvertSpeedFeedback", Nothing)
                 Pane.Valuebox.Text = "77"
-                modSettings.SaveValues(Saved)
+                Lamp.Value(Lamp, "0")
+                Messages.Clear()
+                AnswerFileDialogs(Saved)
+                Click(Main.SaveToolStripMenuItem)
                 Pane.Valuebox.Text = "5"
-                modSettings.LoadSettings(Saved)
-                Assert.Equal("77", Pane.GetValue())
+                Lamp.Value(Lamp, "1")
+                Main.WaitertimeC(20)
+                Before = DriveLogLines()
+                AnswerFileDialogs(Saved)
+                Click(Main.LoadToolStripMenuItem)
+                Assert.Equal({"77", "0"}, {Pane.GetValue(), Lamp.GetValue()})
+                Assert.False(Form1.IsLoadingfile)
+                Assert.Equal({"Configuration saved!", "Configuration Loaded!"}, Messages)
             End Sub)
+        ' While IsLoadingfile is set, the lamp the file puts out writes nothing to the drive.
+        Assert.DoesNotContain(DriveLogSince(Before), Function(Line) Line.Contains(": write"))
     End Sub
 
     <Fact>
@@ -63,6 +77,15 @@ Public Class FileJobTests
             Next
         Next
         Assert.Equal(Listed.Distinct().OrderBy(Function(Index) Index), Sections.Where(Function(Name) Regex.IsMatch(Name, "^[0-9A-F]{4}$")).OrderBy(Function(Index) Index))
+        ' Each table object has its section, named "sub" plus its subindex where the index has more.
+        Dim Objects = ParameterLibrary.CAN_OBJECTS.Cast(Of ParameterLibrary.CAN_Obj).Where(Function(Obj) Obj.Index <> 0).ToList()
+        For Each Obj In Objects.GroupBy(Function(Entry) CInt(Entry.Index) * 256 + Entry.SubIndex).Select(Function(Same) Same.First())
+            Dim Lone = Objects.Where(Function(Entry) Entry.Index = Obj.Index).Select(Function(Entry) Entry.SubIndex).Distinct().Count() = 1 And Obj.SubIndex = 0
+            Dim Name = Hex(Obj.Index) & If(Lone, "", "SUB" & Obj.SubIndex)
+            Assert.True(Keys.ContainsKey(Name), Name & " is missing")
+            Assert.Equal(CStr({2, 5, 3, 6, 4, 7, 8}(Obj.Type)), Keys(Name)("DataType"))
+            Assert.Equal(If(Obj.Register = "Input", "RO", "RW"), Keys(Name)("AccessType"))
+        Next
     End Sub
 
     <Fact>
@@ -84,8 +107,11 @@ Public Class FileJobTests
         Dim Before = DriveLogLines()
         UseCAN()
         Dim Replies = DriveLogSince(Before).Where(Function(Line) Line.Contains("CAN -> t58")).Select(Function(Line) Line.Split(" "c)(3)).ToList()
-        Dim Log = Path.Combine(Folder, "log.txt")
-        Run(Sub() modSettings.SaveLog(Log, 1))
+        Dim Log = Path.Combine(Folder, "log.TXT")
+        Run(Sub()
+                AnswerFileDialogs(Log)
+                Click(Main.LogHexFileToolStripMenuItem)
+            End Sub)
         Assert.NotEmpty(Replies)
         Dim Saved = File.ReadAllText(Log)
         Assert.All(Replies, Sub(Frame) Assert.Contains(Frame, Saved))

@@ -12,11 +12,22 @@ Public Class ParameterJobTests
                 Click(Main.ReadAll)
             End Sub)
         Dim Lines = DriveLogSince(Before)
-        ' Max torque is register 74 of the table, wire address 73 = 0x49, in the block read from 0.
-        Dim Reply = Lines(Array.FindIndex(Lines, Function(Line) Line.Contains("node 1: read holding 0000 x100")) + 1)
-        Dim Bytes = Reply.Substring(Reply.IndexOf("MB  -> ") + 7).Split(" "c).Select(Function(Hex) Convert.ToInt32(Hex, 16)).ToArray()
+        Dim Hold = Registers(Lines, "holding", {"0000 x100", "0064 x100", "00C8 x100", "012C x100", "0190 x100"})
+        Dim Input = Registers(Lines, "input", {"0000 x100", "0064 x80"})
         Run(Sub()
-                Assert.Equal(CStr(Bytes(3 + 2 * &H49) * 256 + Bytes(4 + 2 * &H49)), Pane("Max torque").GetValue())
+                Dim Checked = 0
+                For Each Obj In ParameterLibrary.CAN_OBJECTS.Cast(Of ParameterLibrary.CAN_Obj)
+                    If Obj.Mode <> "Norm" Or Obj.BitHL <> "N" Or Obj.Type < 2 Or Obj.Type > 5 Or Obj.Register = "Coil" Then Continue For
+                    Dim Memory = If(Obj.Register = "Hold", Hold, Input)
+                    Dim Low = Memory(Obj.ModbusAddr - 1)
+                    Dim Expected As Long = If(Obj.Type = 2, CShort(Low - If(Low > 32767, 65536, 0)), Low)
+                    If Obj.Type > 3 Then Expected = CLng(Memory(Obj.ModbusAddr)) << 16 Or Low
+                    If Obj.Type = 4 Then Expected = CInt(Expected - If(Expected > Integer.MaxValue, 4294967296L, 0))
+                    Dim Shown = Main.TextboxParametersPanes.First(Function(Pane) Pane IsNot Nothing AndAlso Pane.Name = Obj.Control)
+                    Assert.True(CStr(Expected) = Shown.GetValue(), Obj.Name & " at " & Obj.ModbusAddr & ": " & Expected & " <> " & Shown.GetValue())
+                    Checked += 1
+                Next
+                Assert.True(Checked > 100)
                 Assert.DoesNotContain(Messages, Function(Text) Text.Contains("Error"))
             End Sub)
         ' Filling the list panes writes nothing back to the drive.
@@ -107,6 +118,19 @@ Public Class ParameterJobTests
             End Sub)
         Assert.DoesNotContain(DriveLogSince(Before), Function(Line) Line.Contains(": read"))
     End Sub
+
+    ''' <summary>The registers of the stand-in's replies to the given reads, from its log.</summary>
+    Private Shared Function Registers(Lines As String(), Kind As String, Reads As String()) As Long()
+        Dim Memory As New List(Of Long)
+        For Each Read In Reads
+            Dim Reply = Lines(Array.FindLastIndex(Lines, Function(Line) Line.Contains("node 1: read " & Kind & " " & Read)) + 1)
+            Dim Bytes = Reply.Substring(Reply.IndexOf("MB  -> ") + 7).Split(" "c).Select(Function(Hex) Convert.ToInt64(Hex, 16)).ToArray()
+            For At = 3 To Bytes.Length - 3 Step 2
+                Memory.Add(Bytes(At) * 256 + Bytes(At + 1))
+            Next
+        Next
+        Return Memory.ToArray()
+    End Function
 
     Private Shared Function Pane(Name As String) As TextboxParameter
         Return Main.TextboxParametersPanes.First(Function(Shown) Shown IsNot Nothing AndAlso Shown.NameinList.Text = Name)

@@ -62,11 +62,13 @@ Public Class StartTests
         Dim Before = DriveLogLines()
         Run(Sub()
                 Dim Lamp As CoilParameter = Main.SearchObj("Reset error", "StatePane")
-                Click(Lamp.CoilValue)
+                ' Switched on as its click does; the pulse alone must put it out again.
+                Lamp.BoolValue.Checked = True
                 Assert.Equal("0", Lamp.GetValue())
             End Sub)
-        Dim Writes = DriveLogSince(Before).Where(Function(l) l.Contains("t6018") AndAlso l.Contains("2B1820")).ToArray()
-        Assert.True(Writes.Length >= 2, String.Join(vbLf, DriveLogSince(Before)))
+        Dim Words = DriveLogSince(Before).Select(Function(l) Text.RegularExpressions.Regex.Match(l, "write 2018/00 = (..) (..)")).Where(Function(m) m.Success).Select(Function(m) Convert.ToInt32(m.Groups(2).Value & m.Groups(1).Value, 16)).ToList()
+        Dim SetAt = Words.FindIndex(Function(Word) (Word And &H2000) <> 0)
+        Assert.True(SetAt >= 0 AndAlso (Words.Last() And &H2000) = 0, String.Join(vbLf, DriveLogSince(Before)))
     End Sub
 
 End Class
