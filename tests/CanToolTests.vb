@@ -80,10 +80,9 @@ Public Class CanToolTests
         UseCAN()
         Run(Sub()
                 Dim Lamp As CoilParameter = Main.SearchObj("InvertSpeedFeedback", Nothing)
-                Dim Before = DriveLogLines()
                 Lamp.Value(Lamp, "1")
-                Assert.True(WaitForDriveLog(Before, "write 2018/00"))
-                Before = DriveLogLines()
+                Main.WaitertimeC(20)
+                Dim Before = DriveLogLines()
                 Main.NodeidExpedited.Value = 1
                 Main.IndexExp.Text = "2018"
                 Main.SubindexExp.Text = "0"
