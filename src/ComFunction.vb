@@ -575,7 +575,6 @@ exitSub:
                                 Form1.ErrorMessage = False
                                 GoTo startagain
                             End If
-                            Form1.seeTime(True)
                             OneObjSender(Obj.name, "read", Nothing, False)
                             Form1.WaitertimeC(3)
                             Form1.seeTime(False)
@@ -1054,13 +1053,16 @@ nextobj:
 
                 Loop Until Form1.SavePhaseOk = True
                 Form1.TimeOutElapsed(Not (Form1.SavePhaseOk), "")
+                Dim SecondPhaseOk As Boolean = Form1.SavePhaseOk
                 Form1.SavePhaseOk = False
                 ' Fixed pauses around WaitertimeD run only after the second phase; a failed first
                 ' phase skips them and the message.
                 System.Threading.Thread.Sleep(500)
                 Form1.WaitertimeD(2)
                 System.Threading.Thread.Sleep(500)
-                MsgBox("Saving complete!", MsgBoxStyle.Information, "")
+                If SecondPhaseOk Then
+                    MsgBox("Saving complete!", MsgBoxStyle.Information, "")
+                End If
             End If
 
         ElseIf Form1.ConnModbus Then
@@ -1139,7 +1141,7 @@ repeatsaveProcedure:
                         Form1.WaitertimeC(1)
                         Form1.seeTime(False)
                     Loop Until Form1.SaveM2 = True Or Form1.TimePassed > 6
-                    If Not (Form1.SaveM1) And ReadTried < 8 Then
+                    If Not (Form1.SaveM2) And ReadTried < 8 Then
                         Readingwait = Readingwait + 25
                         ReadTried = ReadTried + 1
                         GoTo repeatsaveProcedure
@@ -1158,7 +1160,7 @@ repeatsaveProcedure:
                         Form1.WaitertimeC(1)
                         Form1.seeTime(False)
                     Loop Until Form1.SaveM3 = True Or Form1.TimePassed > 10
-                    If Not (Form1.SaveM1) And ReadTried < 8 Then
+                    If Not (Form1.SaveM3) And ReadTried < 8 Then
                         Readingwait = Readingwait + 25
                         ReadTried = ReadTried + 1
                         GoTo repeatsaveProcedure
@@ -1177,7 +1179,7 @@ repeatsaveProcedure:
                         Form1.WaitertimeC(1)
                         Form1.seeTime(False)
                     Loop Until Form1.SaveM4 = True Or Form1.TimePassed > 14
-                    If Not (Form1.SaveM1) And ReadTried < 8 Then
+                    If Not (Form1.SaveM4) And ReadTried < 8 Then
                         Readingwait = Readingwait + 25
                         ReadTried = ReadTried + 1
                         GoTo repeatsaveProcedure
@@ -1196,7 +1198,7 @@ repeatsaveProcedure:
                         Form1.WaitertimeC(1)
                         Form1.seeTime(False)
                     Loop Until Form1.SaveM5 = True Or Form1.TimePassed > 18
-                    If Not (Form1.SaveM1) And ReadTried < 8 Then
+                    If Not (Form1.SaveM5) And ReadTried < 8 Then
                         Readingwait = Readingwait + 25
                         ReadTried = ReadTried + 1
                         GoTo repeatsaveProcedure
@@ -1215,7 +1217,7 @@ repeatsaveProcedure:
                         Form1.WaitertimeC(1)
                         Form1.seeTime(False)
                     Loop Until Form1.SaveM6 = True Or Form1.TimePassed > 20
-                    If Not (Form1.SaveM1) And ReadTried < 8 Then
+                    If Not (Form1.SaveM6) And ReadTried < 8 Then
                         Readingwait = Readingwait + 25
                         ReadTried = ReadTried + 1
                         GoTo repeatsaveProcedure
@@ -1234,7 +1236,7 @@ repeatsaveProcedure:
                         Form1.WaitertimeC(1)
                         Form1.seeTime(False)
                     Loop Until Form1.SaveM7 = True Or Form1.TimePassed > 20
-                    If Not (Form1.SaveM1) And ReadTried < 8 Then
+                    If Not (Form1.SaveM7) And ReadTried < 8 Then
                         Readingwait = Readingwait + 25
                         ReadTried = ReadTried + 1
                         GoTo repeatsaveProcedure
