@@ -135,8 +135,8 @@ Public Class ComboParameter
             ' Together with the new location, these lines make room for the longer digital-input
             ' entries. The combo moves left to x=70 so its right edge stays at 250 (70 + 180), the
             ' same as 130 + 120 before.
-            ComboBox.Width = 180
             ComboBox.Location = New Point(70, 8)
+            ComboBox.Width = 180
             For Each item In DixRiseFallSelectorlist
                 ComboBox.Items.Add(item)
             Next
@@ -425,7 +425,7 @@ Public Class ComboParameter
                     End If
                 Case Else
                     Try
-                        ComboBox.SelectedIndex = Value
+                        Value = ComboBox.SelectedIndex
                     Catch ex As Exception
                         MsgBox("Error message:" & vbCrLf & ex.Message)
 
@@ -1042,10 +1042,10 @@ Public Class ComboParameter
             Case "6 - CAN Address 4"
                 Return 50
             ' For the DI names, MemComboIndex returns the current entry count, including appended
-            ' entries. So any selected entry not matched above yields its index, and no selection
-            ' yields -1.
+            ' entries. Any selected entry not matched above is an appended code and yields that
+            ' code, and no selection yields -1.
             Case Else
-                If MemComboIndex(Control.Text) >= ComboBox.SelectedIndex + 1 Then
+                If ComboBox.SelectedItem Is Nothing Then
                     Return ComboBox.SelectedIndex
                 Else
                     Return CType(CType(ComboBox.SelectedItem, String), Integer)

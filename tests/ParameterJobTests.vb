@@ -44,6 +44,8 @@ Public Class ParameterJobTests
                 Pane("Max torque").Value("1234")
                 Pane("Profile velocity").Value("56789")
                 Pane("SPIDAC scale 1").Value("1.5")
+                ' A digital input code beyond the list's own, as the drive reports it.
+                DataManagement.SettoControl("DI1 rise selector", "Combo", "60")
                 Click(Main.WriteAll)
                 Assert.DoesNotContain(Messages, Function(Text) Text.Contains("Error"))
             End Sub)
@@ -52,6 +54,7 @@ Public Class ParameterJobTests
         Assert.Contains(Lines, Function(Line) Line.Contains("node 1 [PRE-OPERATIONAL]: read 6072/00 = D2 04"))
         Assert.Contains(Lines, Function(Line) Line.Contains("node 1 [PRE-OPERATIONAL]: read 6081/00 = D5 DD 00 00"))
         Assert.Contains(Lines, Function(Line) Line.Contains("node 1 [PRE-OPERATIONAL]: read 200A/01 = 00 00 C0 3F"))
+        Assert.Contains(Lines, Function(Line) Line.Contains("node 1 [PRE-OPERATIONAL]: write 2048/00 = 3C"))
     End Sub
 
     <Fact>
