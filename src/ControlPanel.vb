@@ -255,6 +255,7 @@ Public Class ControlPanel
 
         CheckSetpoint_Changed(sender)
         DataManagement.OneObjSender("Modes of operation", "write", "-4", True)
+        Form1.WaitertimeC(1)
         If Form1.OscilloOn Then Form1.OscilloRequest.Start()
     End Sub
     Private Sub ABSOLUTESET_Click(sender As Object, e As EventArgs) Handles ABSOLUTESET.Click
