@@ -14,11 +14,11 @@ Partial Public Module CreateAddingfile
                 EDS = EDS & "FileRevision=0" & vbNewLine
                 EDS = EDS & "EDSVersion=1.0" & vbNewLine
                 EDS = EDS & "Description=AZ3 CANOpen EDS" & vbNewLine
-                ' Date.Now becomes text through the current culture. These fixed positions assume
-                ' a 10-character date, a space, then the time, and a shorter date or time format
-                ' shifts both slices.
-                EDS = EDS & "CreationTime=" & Mid(Date.Now, 12, 9) & vbNewLine
-                EDS = EDS & "CreationDate=" & Mid(Date.Now, 1, 10) & vbNewLine
+                ' The creation moment is read once and written with fixed invariant formats, so
+                ' the machine's date and time settings do not change the header values.
+                Dim Created As Date = Date.Now
+                EDS = EDS & "CreationTime=" & Created.ToString("hh:mmtt", System.Globalization.CultureInfo.InvariantCulture) & vbNewLine
+                EDS = EDS & "CreationDate=" & Created.ToString("MM-dd-yyyy", System.Globalization.CultureInfo.InvariantCulture) & vbNewLine
                 EDS = EDS & "CreatedBy=" & "BRAROTIA-Interface" & vbNewLine
                 EDS = EDS & "ModificationTime=" & vbNewLine
                 EDS = EDS & "ModificationDate=" & vbNewLine

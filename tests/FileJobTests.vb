@@ -56,7 +56,11 @@ Public Class FileJobTests
         Dim Eds = Path.Combine(Folder, "drive.eds")
         Run(Sub()
                 AnswerFileDialogs(Eds)
+                ' A culture whose dates and times have no fixed width.
+                Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
                 Click(Main.CreateEds)
+                Threading.Thread.CurrentThread.CurrentCulture = Culture
             End Sub)
         Dim Sections As New List(Of String)
         Dim Keys As New Dictionary(Of String, Dictionary(Of String, String))
@@ -70,6 +74,8 @@ Public Class FileJobTests
             End If
         Next
         Assert.Equal(Sections.Count, Sections.Distinct().Count)
+        Assert.Matches("^[01][0-9]:[0-5][0-9][AP]M$", Keys("FILEINFO")("CreationTime"))
+        Assert.Equal(Date.Today.ToString("MM-dd-yyyy", Globalization.CultureInfo.InvariantCulture), Keys("FILEINFO")("CreationDate"))
         Dim Listed As New List(Of String)
         For Each Group In {"MANDATORYOBJECTS", "OPTIONALOBJECTS", "MANUFACTUREROBJECTS"}
             For Number = 1 To CInt(Keys(Group)("SupportedObjects"))
