@@ -321,7 +321,7 @@ Partial Public Module CreateAddingfile
         VariablesMatrix(0, RowMax) = "taurus_obj1401_SYNC_start_value"
         VariablesMatrix(1, RowMax) = "RW"
         VariablesMatrix(2, RowMax) = "7"
-        VariablesMatrix(3, RowMax) = "3"
+        VariablesMatrix(3, RowMax) = "0"
         VariablesMatrix(4, RowMax) = "0"
         VariablesMatrix(5, RowMax) = "1401"
         VariablesMatrix(6, RowMax) = "6"
