@@ -550,6 +550,7 @@ skip:
                 End Select
             Catch s As Exception
                 MsgBox("Error message: " + vbCr + vbLf + s.Message, MsgBoxStyle.Exclamation, "")
+                data = ""
             End Try
 
 
