@@ -248,7 +248,7 @@ Partial Module DataManagement
                             ElseIf Address = "43181003" Then 'FW Version
                                 ' The part after the dot is the first value byte read as hex; for
                                 ' example, "0A" gives 10.
-                                Form1.Firmwareversion.Text = Hex(ValueofCH(2) & ValueofCH(3)) & "." & Convert.ToInt64(ValueofCH(0) & ValueofCH(1), 16)
+                                Form1.Firmwareversion.Text = Convert.ToInt64(ValueofCH(2) & ValueofCH(3), 16) & "." & Convert.ToInt64(ValueofCH(0) & ValueofCH(1), 16)
                                 Form1.NstartFound = True
                                 Continue For
                             End If
@@ -467,7 +467,7 @@ Partial Module DataManagement
                             Else
                             ' Write acknowledgements ("60") and error replies ("80") are not
                             ' mapped onto controls.
-                            If Mid(Address, 1, 2) <> "60" And Mid(Address, 1, 2) <> "80" And (Address <> "4F202000" Or Address <> "4F212000" Or Address <> "4F222000" Or Address <> "4F232000") Then
+                            If Mid(Address, 1, 2) <> "60" And Mid(Address, 1, 2) <> "80" And (Address <> "4F202000" And Address <> "4F212000" And Address <> "4F222000" And Address <> "4F232000") Then
 
                                 Dim AddrCh As String = ""
                                 Dim ValofAdd As String = ""
