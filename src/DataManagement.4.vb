@@ -41,7 +41,7 @@ Partial Module DataManagement
         End If
 
         If (data = "") Then
-            Form1.DataGridCAN.Rows.Insert(0, Comtype, Addr, "", "", index, time)
+            Form1.DataGridCAN.Rows.Insert(0, Comtype, Addr, "", "", index, "", time)
             Exit Sub
         End If
 
@@ -139,8 +139,8 @@ Partial Module DataManagement
             Else
                 ' A TX data field may still end with the 4 CRC hex characters, and these are cut
                 ' off. For example, "00010203ABCD" with CRC "ABCD" becomes "00010203".
-                Dim t1 = Mid(data, data.Length - 3, 4)
-                If Mid(data, data.Length - 3, 4) = crc Then
+                Dim t1 = Microsoft.VisualBasic.Right(data, 4)
+                If Microsoft.VisualBasic.Right(data, 4) = crc Then
                     data = Mid(data, 1, data.Length - 4)
                     Form1.DataGridModbus.Rows.Insert(0, Comtype, Addr, funct, index, nByte, data, crc, time)
                     Exit Sub
@@ -250,7 +250,7 @@ Partial Module DataManagement
             Form1.DataGridModbus.Rows.Insert(0, "TX", Mid(txt, 1, 2), Mid(txt, 3, 2), Mid(txt, 5, 4), "", Mid(txt, 9, 4), Mid(txt, txt.Length - 3, 4), DateTime.Now)
             ' The reply is address, function, byte count and CRC (5 bytes) plus one byte per 8
             ' coils, rounded up. For example, 10 coils gives 1 + 1 + 5 = 7.
-            Dim NCoils As Integer = Convert.ToInt32(Mid(txt, 11, 2), 16)
+            Dim NCoils As Integer = Convert.ToInt32(Mid(txt, 9, 4), 16)
             Dim [rem] As Integer = NCoils Mod 8
             NCoils = NCoils \ 8
             If [rem] > 0 Then
