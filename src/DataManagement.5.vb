@@ -141,6 +141,7 @@ Partial Module DataManagement
                         ' Types above 3 span two 16-bit registers. A read asks for quantity 2, and
                         ' a write sends quantity 2 with byte count 4. Smaller types use one
                         ' register with byte count 2.
+                        If RequestType = "write" AndAlso Value = "" Then Value = GetfromControl(tmpVals.name, tmpVals.mode)
                         If tmpVals.Type > 3 Then
                             If RequestType = "read" Then
                                 ModbusRegHex = "0002"
