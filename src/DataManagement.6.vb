@@ -14,7 +14,7 @@ Partial Module DataManagement
         If mode = "Norm" Then
             Dim k As New TextboxParameter
 
-            For i = 1 To Form1.TextboxParametersPanes.Length
+            For i = 1 To Form1.TextboxParametersPanes.Length - 1
                 k = Form1.TextboxParametersPanes(i)
                 Dim nameA = k.GetName
                 If name = nameA Then
@@ -26,7 +26,7 @@ Partial Module DataManagement
         ElseIf mode = "Coil" Then
             Dim k As New CoilParameter
 
-            For i = 1 To Form1.CoilParametersPanes.Length
+            For i = 1 To Form1.CoilParametersPanes.Length - 1
 
                 k = Form1.CoilParametersPanes(i)
 
@@ -43,7 +43,7 @@ Partial Module DataManagement
 
             Dim k As New ComboParameter
 
-            For i = 1 To Form1.ComboParametersPanes.Length
+            For i = 1 To Form1.ComboParametersPanes.Length - 1
 
                 k = Form1.ComboParametersPanes(i)
 
@@ -313,7 +313,7 @@ Partial Module DataManagement
                 DiagnosticPanel.Errorviewer.Text = "OVER VOLTAGE ERROR: Error in the wiring of the power supply or errors in braking behaviour configuration."
             ElseIf errorN = "8259" Then
                 DiagnosticPanel.Errorviewer.Text = "UNDER VOLTAGE ERROR: Error in the wiring of the power supply or high current absorption of the board."
-            ElseIf errorN = "8260" Or errorN = "8261" Or errorN = "8262" Then
+            ElseIf errorN = "8260" Then
                 DiagnosticPanel.Errorviewer.Text = "OVER CURRENT U: Mechanical obstacle or too high friction or errors in the wiring of the motors."
             ElseIf errorN = "8261" Then
                 DiagnosticPanel.Errorviewer.Text = "OVER CURRENT V: The drive is working over its power capabilities or cannot dissipate enough heat."
