@@ -116,7 +116,7 @@ Public Class DiagnosticPanel
                         waitmaxtime = waitmaxtime + 1
                     ElseIf Form1.OPcode = 4 Then
                         ' OPcode 4 reads an entry only if none has been read yet in this run.
-                        ' Otherwise the pass changes no counter and the loop simply asks again.
+                        ' Otherwise the pass counts as a reply that brings no entry.
                         If Form1.firsTimeHere = True Then
                             Form1.firsTimeHere = False
                             Form1.seeTime(True)
@@ -141,6 +141,8 @@ Public Class DiagnosticPanel
                             If Form1.ReadPass = False Then GoTo EndDiagnose
                             Form1.ReadPass = False
                             Form1.Ntimedone = Form1.Ntimedone + 1
+                        Else
+                            dowhileOK = dowhileOK + 1
                         End If
                     ElseIf Form1.OPcode = 5 Then
                         dowhileOK = dowhileOK + 1
@@ -227,7 +229,7 @@ next_Error_modb:
                                         Form1.TimeOutElapsed(Not Form1.DiagnoseOK, "")
                                         If Form1.DiagnoseOK = True Then
                                             Form1.DiagnoseOK = False
-                                            Do Until dowhileOK > 10 Or waitmaxtime >= Me.NValidError.Text
+                                            Do Until dowhileOK > 10 Or (Me.NValidError.Text <> "" AndAlso waitmaxtime >= Me.NValidError.Text)
                                                 ' Unread bytes are dropped before each request, so a
                                                 ' late reply to an earlier request is not parsed as
                                                 ' this one.
@@ -490,7 +492,7 @@ EndDiagnose:
                     ' This expects the hour digits at characters 25 to 27 of TimeStamp.Text. That
                     ' text is the current date and time, " - ", and then TimeTot. The sum is
                     ' padded to at least two digits.
-                    lastdigit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 28, TimeStamp.Text.Length - 28)
+                    lastdigit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 28, TimeStamp.Text.Length - 27)
                     firstlast3digit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 1, 25)
                     secondlast3digit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 25, 3)
                     bufferDiv = CStr(Convert.ToInt64(CInt(Convert.ToInt64(secondlast3digit))) + Convert.ToInt64((value)))
@@ -502,7 +504,7 @@ EndDiagnose:
             ElseIf Form1.ConnModbus = True Then
                 Hoverf.Text = value
                 If value <> "0" Then
-                    lastdigit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 28, TimeStamp.Text.Length - 28)
+                    lastdigit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 28, TimeStamp.Text.Length - 27)
                     firstlast3digit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 1, 25)
                     secondlast3digit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 25, 3)
                     bufferDiv = CStr(Convert.ToInt64(CInt(Convert.ToInt64(secondlast3digit))) + Convert.ToInt64((value)))
@@ -572,8 +574,7 @@ EndDiagnose:
                     Dim bufferStrg As String = Form1.GridBuffer(Form1.Ntimedone, 1)
                     If bufferStrg(bufferStrg.Length - 3) = "," Then
                     Else
-                        Form1.GridBuffer(Form1.Ntimedone, 1) = bufferStrg
-                        Form1.GridBuffer(Form1.Ntimedone, 2) = value
+                        Form1.GridBuffer(Form1.Ntimedone, 1) = bufferStrg & ", " & value
                     End If
                 End If
             ElseIf Form1.ConnModbus = True Then
@@ -590,14 +591,14 @@ EndDiagnose:
                     ' TimeStampFormat stores.
                     bufferSumdiv = Convert.ToInt64(Microsoft.VisualBasic.Mid(Form1.GridBuffer(Form1.Ntimedone, 1), 3, 3))
                     bufferSumdiv = bufferSumdiv + Convert.ToInt64((value))
-                    Form1.GridBuffer(Form1.Ntimedone, 2) = bufferSumdiv
+                    Form1.GridBuffer(Form1.Ntimedone, 1) = Microsoft.VisualBasic.Mid(Form1.GridBuffer(Form1.Ntimedone, 1), 1, 3) & String.Format("{0:0#}", bufferSumdiv) & Microsoft.VisualBasic.Mid(Form1.GridBuffer(Form1.Ntimedone, 1), 6)
                 End If
             ElseIf Form1.ConnModbus = True Then
                 HourOverFlDH.Text = value
                 If value <> "0" Then
                     bufferSumdiv = Convert.ToInt64(Microsoft.VisualBasic.Mid(Form1.GridBuffer(Form1.Ntimedone, 1), 3, 3))
                     bufferSumdiv = bufferSumdiv + Convert.ToInt64((value))
-                    Form1.GridBuffer(Form1.Ntimedone, 2) = bufferSumdiv
+                    Form1.GridBuffer(Form1.Ntimedone, 1) = Microsoft.VisualBasic.Mid(Form1.GridBuffer(Form1.Ntimedone, 1), 1, 3) & String.Format("{0:0#}", bufferSumdiv) & Microsoft.VisualBasic.Mid(Form1.GridBuffer(Form1.Ntimedone, 1), 6)
                 End If
             End If
         ElseIf sender.name = "NStartDH" Then
