@@ -189,11 +189,14 @@ Partial Public Class Form1
 
                 End If
 
-                ' When a stop-bit item is already selected, the port keeps its current StopBits
-                ' value here.
+                ' When a stop-bit item is already selected, the port takes that value here.
                 If StopControlBoxModbus.SelectedItem Is Nothing Then
                     ModbusPort.StopBits = StopBits.One 'without a selection set 1 stop bit
                     StopControlBoxModbus.SelectedItem = "One" 'combobox set as 1 stop bit
+                ElseIf StopControlBoxModbus.SelectedItem = "Two" Then
+                    ModbusPort.StopBits = StopBits.Two
+                Else
+                    ModbusPort.StopBits = StopBits.One
                 End If
 
 
@@ -329,7 +332,7 @@ Partial Public Class Form1
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, vbCritical, "") 'If error show error message
         End Try
 
 
@@ -473,10 +476,10 @@ Partial Public Class Form1
                 SdoAddr = AddressW.Text
                 Length = LengthW.Text
                 Byte1 = DataB1.Text
-                ' Swaps the two character pairs of DataB2: "1234" becomes "3412". DataB2 needs at
-                ' least four characters or the indexing throws; characters after the fourth are
+                ' Swaps the two character pairs of DataB2: "1234" becomes "3412". Shorter text is
+                ' padded with leading zeros to four characters; characters after the fourth are
                 ' dropped.
-                Byte2 = DataB2.Text(2) & DataB2.Text(3) & DataB2.Text(0) & DataB2.Text(1)
+                Byte2 = DataB2.Text.PadLeft(4, "0"c).Substring(2, 2) & DataB2.Text.PadLeft(4, "0"c).Substring(0, 2)
                 Byte3 = DataB3.Text
                 Byte4 = DataB4.Text
 

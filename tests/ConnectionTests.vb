@@ -6,6 +6,7 @@ Public Class ConnectionTests
                 If Main.ConnModbus Then Click(Main.DisconnectModbus)
                 Main.Nstart.Text = ""
                 Main.Firmwareversion.Text = ""
+                Main.StopControlBoxModbus.SelectedItem = "Two"
             End Sub)
         UseModbus()
         Run(Sub()
@@ -13,6 +14,9 @@ Public Class ConnectionTests
                 Assert.Equal("Connected", Main.Connection.Text)
                 Assert.Equal("42", Main.Nstart.Text)
                 Assert.Equal("1.05", Main.Firmwareversion.Text)
+                ' The stop bits chosen before connecting are the port's.
+                Assert.Equal(IO.Ports.StopBits.Two, Main.ModbusPort.StopBits)
+                Main.StopControlBoxModbus.SelectedItem = "One"
             End Sub)
     End Sub
 
