@@ -219,8 +219,8 @@ notevaluable:
         ' method. They are added back at the end.
         RemoveHandler WriteMCheck.CheckedChanged, AddressOf WriteReadMCheck_CheckedChanged
         RemoveHandler ReadMCheck.CheckedChanged, AddressOf WriteReadMCheck_CheckedChanged
-        FunctionBox.Items.Clear()
         If sender.Checked = True Then
+            FunctionBox.Items.Clear()
             If sender.name = "WriteMCheck" Then
                 ReadMCheck.Checked = False
             ElseIf sender.name = "ReadMCheck" Then
