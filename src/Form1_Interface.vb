@@ -18,7 +18,12 @@ Partial Public Class Form1
 
         ' Addresses are not changed while a read-all or a file load is running.
         If Not (ReadAllOn Or IsLoadingfile) Then
-            Data_Conv.Intv = NewAddressValue.Text
+            Try
+                Data_Conv.Intv = NewAddressValue.Text
+            Catch ex As Exception
+                MsgBox("Error message:" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
+                Exit Sub
+            End Try
             AddressNewSetted = Data_Conv.Intv
             Dim stringbyte As String = ""
             ' Each Bytev field becomes two hex digits, so the payload is always 8 characters.
@@ -565,7 +570,7 @@ Partial Public Class Form1
         If SearchAllCheckM.Checked = True Then
             SearchAllOn = True
         Else
-            If SearchAllCheck.Checked = False Then
+            If SearchAllCheckM.Checked = False Then
                 SearchAllOn = False
             End If
         End If
@@ -771,7 +776,7 @@ Partial Public Class Form1
                             RegCAN = CANPort.BytesToRead
                             If RegCAN <= 0 Then Exit Do
                         Else
-                            Continue While
+                            Continue Do
                         End If
                     End If
                 Loop
