@@ -68,11 +68,12 @@ Public Class HighlightedLabel
     End Sub
 
     ''' <summary>
-    ''' Setting the text fires TextChanged, which recolours and resizes the frame.
+    ''' Setting the text fires TextChanged, which recolours the frame; the frame is then sized to the new text.
     ''' </summary>
     Public Sub TextIn(value As String)
 
         Label.Text = value
+        Call AreaLimitFormat
 
     End Sub
 
