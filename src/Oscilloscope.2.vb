@@ -179,13 +179,13 @@ Partial Public Class Oscilloscope
 
                 'creazione connessione
                 If Form1.CHParam(0) Is Nothing Or Form1.CHParam(0) = "" Then
-                    ' Each pass resends the channel 1 request and waits; the loop exits only once
-                    ' selectorCH equals 1, so it does not end unless selectorCH changes while
-                    ' WaitertimeC runs.
+                    ' Each pass resends the channel 1 request and waits; the loop exits once
+                    ' selectorCH equals 1 or Form1.TimePassed exceeds 3.
                     Do
                         DataManagement.CANWriteLog(Can_Copy_String)
                         Form1.WaitertimeC(2)
-                    Loop Until selectorCH = 1
+                        Form1.seeTime(False)
+                    Loop Until selectorCH = 1 Or Form1.TimePassed > 3
                 Else
                     ' A saved name missing from the list is added first, so the selection always
                     ' lands on a list entry.
@@ -205,7 +205,8 @@ Partial Public Class Oscilloscope
                     Do
                         DataManagement.CANWriteLog(setachCAN)
                         Form1.WaitertimeC(2)
-                    Loop Until selectorCH = 2
+                        Form1.seeTime(False)
+                    Loop Until selectorCH = 2 Or Form1.TimePassed > 3
                 Else
                     If ChanSel2.Items.Contains(Form1.CHParam(1)) Then
                         ChanSel2.SelectedItem = Form1.CHParam(1)
@@ -220,7 +221,8 @@ Partial Public Class Oscilloscope
                     Do
                         DataManagement.CANWriteLog(setachCAN1)
                         Form1.WaitertimeC(2)
-                    Loop Until selectorCH = 3
+                        Form1.seeTime(False)
+                    Loop Until selectorCH = 3 Or Form1.TimePassed > 3
                 Else
                     If ChanSel3.Items.Contains(Form1.CHParam(2)) Then
                         ChanSel3.SelectedItem = Form1.CHParam(2)
@@ -235,7 +237,8 @@ Partial Public Class Oscilloscope
                     Do
                         DataManagement.CANWriteLog(setachCAN2)
                         Form1.WaitertimeC(2)
-                    Loop Until selectorCH = 4
+                        Form1.seeTime(False)
+                    Loop Until selectorCH = 4 Or Form1.TimePassed > 3
                 Else
                     If ChanSel4.Items.Contains(Form1.CHParam(3)) Then
                         ChanSel4.SelectedItem = Form1.CHParam(3)
@@ -249,28 +252,28 @@ Partial Public Class Oscilloscope
                 selectorCH = 0
             ElseIf Form1.ConnModbus = True Then
                 ' On Modbus nothing is requested; the saved names are used as they are.
-                If ChanSel1.Items.Contains(Form1.CHParam(0)) Then
+                If Form1.CHParam(0) Is Nothing OrElse ChanSel1.Items.Contains(Form1.CHParam(0)) Then
                     ChanSel1.SelectedItem = Form1.CHParam(0)
                 Else
                     ChanSel1.Items.Add(Form1.CHParam(0))
                     ChanSel1.SelectedItem = Form1.CHParam(0)
                 End If
                 selectorCH = 1
-                If ChanSel2.Items.Contains(Form1.CHParam(1)) Then
+                If Form1.CHParam(1) Is Nothing OrElse ChanSel2.Items.Contains(Form1.CHParam(1)) Then
                     ChanSel2.SelectedItem = Form1.CHParam(1)
                 Else
                     ChanSel2.Items.Add(Form1.CHParam(1))
                     ChanSel2.SelectedItem = Form1.CHParam(1)
                 End If
                 selectorCH = 2
-                If ChanSel3.Items.Contains(Form1.CHParam(2)) Then
+                If Form1.CHParam(2) Is Nothing OrElse ChanSel3.Items.Contains(Form1.CHParam(2)) Then
                     ChanSel3.SelectedItem = Form1.CHParam(2)
                 Else
                     ChanSel3.Items.Add(Form1.CHParam(2))
                     ChanSel3.SelectedItem = Form1.CHParam(2)
                 End If
                 selectorCH = 3
-                If ChanSel4.Items.Contains(Form1.CHParam(3)) Then
+                If Form1.CHParam(3) Is Nothing OrElse ChanSel4.Items.Contains(Form1.CHParam(3)) Then
                     ChanSel4.SelectedItem = Form1.CHParam(3)
                 Else
                     ChanSel4.Items.Add(Form1.CHParam(3))
