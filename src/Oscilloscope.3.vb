@@ -269,14 +269,14 @@ Partial Public Class Oscilloscope
 
         ' sender is late-bound and must be an indexable Double array. A time is stored and TIME0
         ' updated only while its last element is still 0.
-        If sender.Last = 0 Then
+        If DirectCast(sender, Double())(DirectCast(sender, Double()).Length - 1) = 0 Then
             'Subtract the time when the data is storage each second
             Form1.TIME1 = DateTime.UtcNow
             Form1.TIME3 = Form1.TIME1 - Form1.TIME2
             ' convert the time to double with millisecond round
-            If Form1.TIME3.Minutes <> 0 Then
-                ' Minutes are added but hours are dropped: 2 min 3.250 s gives 123.25.
-                Form1.TIME0 = (Form1.TIME3.Minutes * 60) + (Form1.TIME3.Seconds + (Form1.TIME3.Milliseconds / 1000))
+            If Math.Truncate(Form1.TIME3.TotalMinutes) <> 0 Then
+                ' All whole minutes, hours included, are added: 2 min 3.250 s gives 123.25.
+                Form1.TIME0 = (Math.Truncate(Form1.TIME3.TotalMinutes) * 60) + (Form1.TIME3.Seconds + (Form1.TIME3.Milliseconds / 1000))
             Else
                 Form1.TIME0 = Form1.TIME3.Seconds + (Form1.TIME3.Milliseconds / 1000)
             End If
