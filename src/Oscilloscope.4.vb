@@ -259,7 +259,7 @@ Partial Public Class Oscilloscope
             ' Panel1 and its children are never scaled. Nested controls keep their X position and
             ' only their Y is scaled.
             If Controll.name <> "Panel1" Then
-                If Controll.controls.Count > 0 And diecount < Controll.controls.Count Then
+                If Controll.controls.Count > 0 Then
                     diecount = diecount + 1
                     ResizeLoop(Controll, scalefactorWidth, scalefactorHeigth)
                 End If
@@ -287,7 +287,7 @@ Partial Public Class Oscilloscope
 
                 For Each Controll In Me.Controls
                     If Controll.name <> "Panel1" AndAlso Controll.name <> "Panel14" Then
-                        If Controll.controls.Count > 0 And diecount < Controll.controls.Count Then
+                        If Controll.controls.Count > 0 Then
                             diecount = diecount + 1
                             ResizeLoop(Controll, scaleW, scaleH)
                         End If
@@ -295,7 +295,7 @@ Partial Public Class Oscilloscope
                             'controls on form
                             .Height = .Height * scaleH / 100
                             .Width = .Width * scaleW / 100
-                            .Location = New Point(.Location.X * scaleW / 100, .Location.Y * scaleH / 100)
+                            .Location = New Point(.Location.X * scaleW / 100, .Location.Y)
                             .Location = New Point(.Location.X, .Location.Y * scaleH / 100)
                         End With
                     End If
