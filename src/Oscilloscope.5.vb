@@ -96,14 +96,14 @@ Partial Public Class Oscilloscope
         Chmin3.Text = Convert.ToString(buff3Y.Min + buff3Y.Min * -0.1)
         Chmin4.Text = Convert.ToString(buff4Y.Min + buff4Y.Min * -0.1)
 
-        meminy1 = buff1Y.Max + buff1Y.Max * 0.1
-        meminy2 = buff2Y.Max + buff2Y.Max * 0.1
-        meminy3 = buff3Y.Max + buff3Y.Max * 0.1
-        meminy4 = buff4Y.Max + buff4Y.Max * 0.1
-        memaxy1 = buff1Y.Min + buff1Y.Min * -0.1
-        memaxy2 = buff2Y.Min + buff2Y.Min * -0.1
-        memaxy3 = buff3Y.Min + buff3Y.Min * -0.1
-        memaxy4 = buff4Y.Min + buff4Y.Min * -0.1
+        memaxy1 = buff1Y.Max + buff1Y.Max * 0.1
+        memaxy2 = buff2Y.Max + buff2Y.Max * 0.1
+        memaxy3 = buff3Y.Max + buff3Y.Max * 0.1
+        memaxy4 = buff4Y.Max + buff4Y.Max * 0.1
+        meminy1 = buff1Y.Min + buff1Y.Min * -0.1
+        meminy2 = buff2Y.Min + buff2Y.Min * -0.1
+        meminy3 = buff3Y.Min + buff3Y.Min * -0.1
+        meminy4 = buff4Y.Min + buff4Y.Min * -0.1
 
         ' Converting a Double implicitly to the String fields requires Option Strict Off. The X
         ' range is taken from channel 1's buffer only.
