@@ -84,6 +84,7 @@ Partial Public Class Oscilloscope
                 End If
             Else
                 TrackerON = False
+                RemoveHandler DataPlot1.MouseMove, AddressOf DataPlot1_Click
                 ' LineY is still Nothing if no track has run yet.
                 If LineY IsNot Nothing Then
                     LineY.LineColor = Color.Transparent
@@ -101,11 +102,11 @@ Partial Public Class Oscilloscope
                 DataPlot1.Render(False, False)
             End If
         ElseIf Command = "end" Then
-            If IsFirstTrack = False Then
-                ' If the button reads "Start", the re-entered call hides the lines and sets
-                ' IsFirstTrack before the lines below run.
-                TrackerSel.SelectedIndex = 0
+            ' If the button reads "Start", the re-entered call hides the lines and sets
+            ' IsFirstTrack before the check below runs.
+            TrackerSel.SelectedIndex = 0
 
+            If IsFirstTrack = False Then
                 LineY.LineColor = Color.Transparent
                 LineX.LineColor = Color.Transparent
 
@@ -136,6 +137,8 @@ Partial Public Class Oscilloscope
 
                 ' The lines are created in red at the pointer, then recolored and moved to the
                 ' selected channel's axis below.
+                If LineX IsNot Nothing Then DataPlot1.Plot.Remove(LineX)
+                If LineY IsNot Nothing Then DataPlot1.Plot.Remove(LineY)
                 LineX = DataPlot1.Plot.AddHorizontalLine(y1, Color.Red, 1.4, LineStyle.Dash)
                 LineY = DataPlot1.Plot.AddVerticalLine(x1, Color.Red, 1.4, LineStyle.Dash)
 

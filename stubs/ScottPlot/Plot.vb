@@ -126,6 +126,13 @@ Public Class Plot
         Return line
     End Function
 
+    ''' <summary>Removes one plottable; the others and the axes stay.</summary>
+    Public Sub Remove(plottable As Object)
+        SyncLock Plottables
+            Plottables.Remove(plottable)
+        End SyncLock
+    End Sub
+
     ''' <summary>Removes every plottable; the axes and their limits stay.</summary>
     Public Sub Clear()
         SyncLock Plottables
