@@ -1,4 +1,5 @@
 Public Class TextboxParameter
+    Private NameVisualSingleLocation As Point? = Nothing
     Private Sub ParameterNameVisualNameChange(sender As Object, e As EventArgs) Handles ParameterNameVisual.TextChanged
         ' The handler detaches itself because it rewrites ParameterNameVisual.Text below, which
         ' would otherwise raise TextChanged again and re-enter. It is attached again on the way
@@ -68,7 +69,14 @@ Public Class TextboxParameter
         Next
         If name2 = vbNullString Then
             ParameterNameVisual.Text = name1
+            ParameterNameVisualH.Visible = False
+            If NameVisualSingleLocation.HasValue Then
+                ParameterNameVisual.Location = NameVisualSingleLocation.Value
+            End If
         Else
+            If Not NameVisualSingleLocation.HasValue Then
+                NameVisualSingleLocation = ParameterNameVisual.Location
+            End If
             ParameterNameVisual.Text = name1
             ParameterNameVisualH.Text = name2
             ' With two lines, the first label moves up to y=1 and the second sits at y=17, so both
@@ -222,9 +230,14 @@ Public Class TextboxParameter
             ControlPanel.Controlword_copy.Text = Valuebox.Text
         Else
             If sender.parent.name = "DigitalInputBytes" Then
-                ' The text must convert to an integer, or the cast throws. Only the low 8 bits are
-                ' used.
-                Dim bateO = CType(sender.text, Integer)
+                ' Text that does not convert to an integer leaves the indicators as they are. Only
+                ' the low 8 bits are used.
+                Dim bateO As Integer
+                Try
+                    bateO = CType(sender.text, Integer)
+                Catch ex As InvalidCastException
+                    Exit Sub
+                End Try
 
                 '1 0 0 0 0 0 0 0
                 If (bateO And 1) = 1 Then
