@@ -164,8 +164,9 @@ Module modSettings
                     Exit While
                 End If
             Catch ex As Exception
-                ' A read failure closes the file instead of being rethrown to the caller.
+                ' A read failure closes the file and is then rethrown to the caller.
                 FClose(FileNo)
+                Throw New Exception(ex.Message)
             End Try
         End While
     End Sub
