@@ -428,8 +428,6 @@ skip:
                         bytev2 = String.Format("{0:X2}", Data_Conv.Bytev0)
                         bytev3 = String.Format("{0:X2}", Data_Conv.Bytev3)
                         bytev4 = String.Format("{0:X2}", Data_Conv.Bytev2)
-                        Dim fl As Double = Data_Conv.Floatv
-                        Dim lng = CDbl(data)
                         unhex = bytev2 & bytev1 & bytev4 & bytev3
                 End Select
 

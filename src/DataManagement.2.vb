@@ -36,7 +36,6 @@ Partial Module DataManagement
                 Dim AddressModbus As String = Mid(str, 1, str.Length - 4)
                 Dim CRC As String = Mid(str, str.Length - 3)
 
-                Dim Address As String
                 Dim CommandFunction As String = Mid(str, 1, 2)
                 Dim FunctionCode As String = Mid(str, 3, 2)
                 Dim PayloadByte As String

@@ -139,7 +139,6 @@ Partial Module DataManagement
             Else
                 ' A TX data field may still end with the 4 CRC hex characters, and these are cut
                 ' off. For example, "00010203ABCD" with CRC "ABCD" becomes "00010203".
-                Dim t1 = Microsoft.VisualBasic.Right(data, 4)
                 If Microsoft.VisualBasic.Right(data, 4) = crc Then
                     data = Mid(data, 1, data.Length - 4)
                     Form1.DataGridModbus.Rows.Insert(0, Comtype, Addr, funct, index, nByte, data, crc, time)

@@ -254,13 +254,11 @@ Partial Public Class Oscilloscope
         End If
     End Sub
     Public Function ResizeLoop(Root As Object, scalefactorWidth As Integer, scalefactorHeigth As Integer)
-        Dim diecount As Integer = 0
         For Each Controll In Root.Controls
             ' Panel1 and its children are never scaled. Nested controls keep their X position and
             ' only their Y is scaled.
             If Controll.name <> "Panel1" Then
                 If Controll.controls.Count > 0 Then
-                    diecount = diecount + 1
                     ResizeLoop(Controll, scalefactorWidth, scalefactorHeigth)
                 End If
                 ' The / operator divides as Double, and the result is rounded when stored back. A
@@ -275,7 +273,6 @@ Partial Public Class Oscilloscope
         ' While the form is hidden nothing is scaled and the stored size is kept, so the first
         ' visible resize scales from that older size.
         If Me.Visible Then
-            Dim diecount As Integer = 0
             With Me.Size
                 Dim SizeChanger = OscilloscopeSize
 
@@ -288,7 +285,6 @@ Partial Public Class Oscilloscope
                 For Each Controll In Me.Controls
                     If Controll.name <> "Panel1" AndAlso Controll.name <> "Panel14" Then
                         If Controll.controls.Count > 0 Then
-                            diecount = diecount + 1
                             ResizeLoop(Controll, scaleW, scaleH)
                         End If
                         With Controll
