@@ -1319,7 +1319,7 @@ Public Class ComboParameter
     ''' </summary>
     Private Sub ChangeHighlightColor(ByVal counter As Integer)
         If Form1.ReadAllOn = False Then
-            For i = 0 To CType(counter, Integer)
+            For i = 0 To counter
 
                 HTGreenLine.BackColor = Color.PaleGreen
                 HBGreenLine.BackColor = Color.PaleGreen

@@ -449,7 +449,7 @@ Partial Module DataManagement
                             Dim ValueofAdd As String = ""
                             For Each Oby In ParameterLibrary.CAN_OBJECTS
                                 AddressCh = $"{Oby.index:X4}{Oby.subindex:X2}"
-                                ValueofAdd = CStr(Address(4) & Address(5) & Address(2) & Address(3) & Address(6) & Address(7))
+                                ValueofAdd = Address(4) & Address(5) & Address(2) & Address(3) & Address(6) & Address(7)
                                 If AddressCh = ValueofAdd Then
                                     If Mid(Address, 3, 4) = "1820" Or Mid(Address, 3, 4) = "1920" Or Mid(Address, 3, 4) = "1B20" Then
                                         ErrorCode = HexMessageToDecimal(ValueofCH, Oby.type, Oby.control, "none")
@@ -474,7 +474,7 @@ Partial Module DataManagement
 
                                     For Each Oby In ParameterLibrary.CAN_OBJECTS
                                         AddrCh = $"{Oby.index:X4}{Oby.subindex:X2}"
-                                        ValofAdd = CStr(Address(4) & Address(5) & Address(2) & Address(3) & Address(6) & Address(7))
+                                        ValofAdd = Address(4) & Address(5) & Address(2) & Address(3) & Address(6) & Address(7)
                                         If AddrCh = ValofAdd Then
                                             If Mid(Address, 3, 4) = "0000" Or Address = "0" Then
                                                 SettoControl(Oby.name, Oby.mode, ErrorCode, "")

@@ -495,7 +495,7 @@ EndDiagnose:
                     lastdigit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 28, TimeStamp.Text.Length - 27)
                     firstlast3digit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 1, 25)
                     secondlast3digit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 25, 3)
-                    bufferDiv = CStr(Convert.ToInt64(CInt(Convert.ToInt64(secondlast3digit))) + Convert.ToInt64((value)))
+                    bufferDiv = CStr(Convert.ToInt64(secondlast3digit) + Convert.ToInt64(value))
                     If bufferDiv.Length = 1 Then
                         bufferDiv = "0" & bufferDiv
                     End If
@@ -507,7 +507,7 @@ EndDiagnose:
                     lastdigit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 28, TimeStamp.Text.Length - 27)
                     firstlast3digit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 1, 25)
                     secondlast3digit = Microsoft.VisualBasic.Mid(TimeStamp.Text, 25, 3)
-                    bufferDiv = CStr(Convert.ToInt64(CInt(Convert.ToInt64(secondlast3digit))) + Convert.ToInt64((value)))
+                    bufferDiv = CStr(Convert.ToInt64(secondlast3digit) + Convert.ToInt64(value))
                     If bufferDiv.Length = 1 Then
                         bufferDiv = "0" & bufferDiv
                     End If

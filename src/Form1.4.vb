@@ -210,7 +210,7 @@ notevaluable:
     Private Sub SendNewBaud_Click(sender As Object, e As EventArgs) Handles SendNewBaud.Click
         ' Reads the second control (index 1) of the button's parent. It must be a ComboParameter
         ' or the cast throws.
-        Dim ValueToChange As String = CType(CType(sender.parent, Object).controls(1), ComboParameter).SendComboValue
+        Dim ValueToChange As String = CType(sender.parent.controls(1), ComboParameter).SendComboValue
         SendNewBaudrate(ValueToChange)
     End Sub
 
