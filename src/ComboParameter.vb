@@ -1225,7 +1225,7 @@ Public Class ComboParameter
     End Sub
 
 
-    Private Sub Value_KeyPress(sender As Object, e As EventArgs) Handles ComboBox.SelectedValueChanged
+    Private Sub ComboBox_SelectedValueChanged(sender As Object, e As EventArgs) Handles ComboBox.SelectedValueChanged
 
     End Sub
 
@@ -1236,7 +1236,7 @@ Public Class ComboParameter
     ''' </summary>
     Public Sub NewEventCombo()
 
-        AddHandler ComboBox.SelectedValueChanged, AddressOf Value_KeyPress
+        AddHandler ComboBox.SelectedValueChanged, AddressOf ComboBox_SelectedValueChanged
         AddHandler ComboBox.SelectedIndexChanged, AddressOf ComboBox_SelectedIndexChanged
     End Sub
     ''' <summary>
@@ -1244,7 +1244,7 @@ Public Class ComboParameter
     ''' </summary>
     Public Sub RemoveEventCombo()
 
-        RemoveHandler ComboBox.SelectedValueChanged, AddressOf Value_KeyPress
+        RemoveHandler ComboBox.SelectedValueChanged, AddressOf ComboBox_SelectedValueChanged
         RemoveHandler ComboBox.SelectedIndexChanged, AddressOf ComboBox_SelectedIndexChanged
     End Sub
 

@@ -514,7 +514,7 @@ Partial Module DataManagement
                     If Form1.NstartRequest = True Then
                         If chunkArr(1) & chunkArr(2) = "2B0E" Then
 
-                            Dim FrimwareVersion As String = ""
+                            Dim FirmwareVersion As String = ""
                             For lenghtdecode As Integer = 0 To chunkArr.Length - 1
                                 ' The first 2E byte, the ASCII dot, marks the version. The text is
                                 ' built from the byte before it and the two bytes after it. If the
@@ -523,16 +523,16 @@ Partial Module DataManagement
                                 ' With no 2E byte the label is cleared.
                                 If chunkArr(lenghtdecode) = "2E" Then
                                     Try
-                                        FrimwareVersion = hex2ascii(chunkArr(lenghtdecode - 1)) & "." & hex2ascii(chunkArr(lenghtdecode + 1)) & hex2ascii(chunkArr(lenghtdecode + 2))
+                                        FirmwareVersion = hex2ascii(chunkArr(lenghtdecode - 1)) & "." & hex2ascii(chunkArr(lenghtdecode + 1)) & hex2ascii(chunkArr(lenghtdecode + 2))
                                     Catch ex As Exception
-                                        FrimwareVersion = hex2ascii(chunkArr(lenghtdecode - 1)) & ".0" & hex2ascii(chunkArr(lenghtdecode + 1))
+                                        FirmwareVersion = hex2ascii(chunkArr(lenghtdecode - 1)) & ".0" & hex2ascii(chunkArr(lenghtdecode + 1))
                                     End Try
 
 
                                     Exit For
                                 End If
                             Next
-                            Form1.Firmwareversion.Text = FrimwareVersion
+                            Form1.Firmwareversion.Text = FirmwareVersion
 
                         ElseIf Form1.Nstart.Text = "" Then
                             Dim readvalue As Integer = Nothing

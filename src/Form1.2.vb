@@ -10,10 +10,10 @@ Partial Public Class Form1
         Dim CountInputs, CountOutputs, CountCoils As Integer : CountInputs = CountOutputs = CountCoils = 0 '"CountInputs" is a memory of Textbox parameters, "CountOutputs" is a memory of Combo parameters and "CountCoils" is a memory of Coil parameters. In this app, a textbox is used as input and a combobox as output.
         Dim PositionNumber As Integer
         ' Entries whose mode is none of Norm, Combo or Coil get no pane.
-        For Each EmcyCode In ParameterLibrary.CAN_OBJECTS 'Initialization of each EMCY code class
-            PositionNumber = EmcyCode.position
+        For Each CanObject In ParameterLibrary.CAN_OBJECTS 'Initialization of each parameter's pane
+            PositionNumber = CanObject.position
 
-            If EmcyCode.mode = "Norm" Then
+            If CanObject.mode = "Norm" Then
                 CountInputs = CountInputs + 1
                 ' The placeholder panel for an entry is named "P" plus its position, e.g. position
                 ' 54 gives "P54".
@@ -26,28 +26,28 @@ Partial Public Class Form1
 
                 With TextboxParametersPanes(CountInputs)
                     .Parent = Position
-                    .Name = EmcyCode.control
-                    .NameinList.Text = EmcyCode.name
-                    .ParameterNameVisual.Text = EmcyCode.name
-                    .TypeData.Text = EmcyCode.type
-                    .BitHighLow.Text = EmcyCode.bithl
-                    .IndexC.Text = EmcyCode.index
-                    .Subindex.Text = EmcyCode.subindex
-                    .IndexM.Text = EmcyCode.modbusaddr
+                    .Name = CanObject.control
+                    .NameinList.Text = CanObject.name
+                    .ParameterNameVisual.Text = CanObject.name
+                    .TypeData.Text = CanObject.type
+                    .BitHighLow.Text = CanObject.bithl
+                    .IndexC.Text = CanObject.index
+                    .Subindex.Text = CanObject.subindex
+                    .IndexM.Text = CanObject.modbusaddr
                     .MaxValue.Text = "-"
                     .MinValue.Text = "-"
-                    .EdsName.Text = EmcyCode.edsname
-                    .FirmwareName.Text = EmcyCode.firmwarename
-                    .Control.Text = EmcyCode.control
-                    .Mode.Text = EmcyCode.mode
-                    .Register.Text = EmcyCode.register
+                    .EdsName.Text = CanObject.edsname
+                    .FirmwareName.Text = CanObject.firmwarename
+                    .Control.Text = CanObject.control
+                    .Mode.Text = CanObject.mode
+                    .Register.Text = CanObject.register
 
                     .SetBounds(0, 0, 300, 50)
                     .Visible = True
 
                     ' Entries read from an input register get a disabled value box, so they cannot
                     ' be edited here.
-                    If EmcyCode.register = "Input" Then
+                    If CanObject.register = "Input" Then
                         .Valuebox.Enabled = False
                         .Valuebox.BackColor = Color.White 'not working somehow
                         .Valuebox.ForeColor = Color.Black
@@ -55,7 +55,7 @@ Partial Public Class Form1
 
                 End With
 
-            ElseIf EmcyCode.mode = "Combo" Then
+            ElseIf CanObject.mode = "Combo" Then
                 CountOutputs = CountOutputs + 1
                 Dim PanelName As String = "P" & PositionNumber
                 Dim Position = SearchObj(PanelName, Nothing)
@@ -64,28 +64,28 @@ Partial Public Class Form1
                 ComboParametersPanes(CountOutputs) = New ComboParameter
                 With ComboParametersPanes(CountOutputs)
                     .Parent = Position
-                    .Name = EmcyCode.control
-                    .NameinList.Text = EmcyCode.name
-                    .ParameterNameVisual.Text = EmcyCode.name
-                    .TypeData.Text = EmcyCode.type
-                    .BitHighLow.Text = EmcyCode.bithl
-                    .IndexC.Text = EmcyCode.index
-                    .Subindex.Text = EmcyCode.subindex
-                    .IndexM.Text = EmcyCode.modbusaddr
+                    .Name = CanObject.control
+                    .NameinList.Text = CanObject.name
+                    .ParameterNameVisual.Text = CanObject.name
+                    .TypeData.Text = CanObject.type
+                    .BitHighLow.Text = CanObject.bithl
+                    .IndexC.Text = CanObject.index
+                    .Subindex.Text = CanObject.subindex
+                    .IndexM.Text = CanObject.modbusaddr
                     .MaxValue.Text = "-"
                     .MinValue.Text = "-"
-                    .EdsName.Text = EmcyCode.edsname
-                    .FirmwareName.Text = EmcyCode.firmwarename
-                    .Control.Text = EmcyCode.control
-                    .Mode.Text = EmcyCode.mode
-                    .Register.Text = EmcyCode.register
+                    .EdsName.Text = CanObject.edsname
+                    .FirmwareName.Text = CanObject.firmwarename
+                    .Control.Text = CanObject.control
+                    .Mode.Text = CanObject.mode
+                    .Register.Text = CanObject.register
 
                     .SetBounds(0, 0, 500, 50)
 
 
                     ' The entry at position 78 still gets a pane and an array slot, but it is kept
                     ' hidden and disabled.
-                    If EmcyCode.position = "78" Then
+                    If CanObject.position = "78" Then
                         .visible = False
                         .enabled = False
                     Else
@@ -95,7 +95,7 @@ Partial Public Class Form1
 
                 End With
 
-            ElseIf EmcyCode.mode = "Coil" Then
+            ElseIf CanObject.mode = "Coil" Then
                 CountCoils = CountCoils + 1
                 Dim PanelName As String = "P" & PositionNumber
                 Dim Position = SearchObj(PanelName, Nothing)
@@ -104,21 +104,21 @@ Partial Public Class Form1
                 CoilParametersPanes(CountCoils) = New CoilParameter
                 With CoilParametersPanes(CountCoils)
                     .Parent = Position
-                    .Name = EmcyCode.control
-                    .NameinList.Text = EmcyCode.name
-                    .ParameterNameVisual.Text = EmcyCode.name
-                    .TypeData.Text = EmcyCode.type
-                    .BitHighLow.Text = EmcyCode.bithl
-                    .IndexC.Text = EmcyCode.index
-                    .Subindex.Text = EmcyCode.subindex
-                    .IndexM.Text = EmcyCode.modbusaddr
+                    .Name = CanObject.control
+                    .NameinList.Text = CanObject.name
+                    .ParameterNameVisual.Text = CanObject.name
+                    .TypeData.Text = CanObject.type
+                    .BitHighLow.Text = CanObject.bithl
+                    .IndexC.Text = CanObject.index
+                    .Subindex.Text = CanObject.subindex
+                    .IndexM.Text = CanObject.modbusaddr
                     .MaxValue.Text = "-"
                     .MinValue.Text = "-"
-                    .EdsName.Text = EmcyCode.edsname
-                    .FirmwareName.Text = EmcyCode.firmwarename
-                    .Control.Text = EmcyCode.control
-                    .Mode.Text = EmcyCode.mode
-                    .Register.Text = EmcyCode.register
+                    .EdsName.Text = CanObject.edsname
+                    .FirmwareName.Text = CanObject.firmwarename
+                    .Control.Text = CanObject.control
+                    .Mode.Text = CanObject.mode
+                    .Register.Text = CanObject.register
 
                     .SetBounds(0, 0, 300, 50)
                     .Visible = True

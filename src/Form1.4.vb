@@ -100,11 +100,11 @@ Partial Public Class Form1
                 ' Both '.' and ',' are turned into the current culture's separator, so "1.5" and
                 ' "1,5" compare equal. The comparison stays textual, so "1.50" and "1.5" are still
                 ' different.
-                Dim currency As String = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+                Dim DecimalSeparator As String = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
                 Dim v1value As String = tempDataElementsConfig1(1)
-                v1value = v1value.Replace(".", currency).Replace(",", currency)
+                v1value = v1value.Replace(".", DecimalSeparator).Replace(",", DecimalSeparator)
                 Dim v2value As String = tempDataElementsConfig2(1)
-                v2value = v2value.Replace(".", currency).Replace(",", currency)
+                v2value = v2value.Replace(".", DecimalSeparator).Replace(",", DecimalSeparator)
                 Dim InputRegEditFlag As Boolean = False
                 Dim tempDataElements() As String = Split(DataConfront(0, i), " | ")                         'Splitting in the path of the TMC file
                 ' The row index i is used directly as the CAN_OBJECTS index, and only up to 260.

@@ -29,9 +29,9 @@ Partial Public Class Oscilloscope
         Timeinterval.SelectedIndex = 4
         TrackerSel.SelectedIndex = 0
 
-        ' Removes any earlier MouseMove subscription to DataPlot1_Click. RemoveHandler does
+        ' Removes any earlier MouseMove subscription to DataPlot1_MouseMove. RemoveHandler does
         ' nothing if none is attached, so the window opens with mouse tracking off.
-        RemoveHandler DataPlot1.MouseMove, AddressOf DataPlot1_Click
+        RemoveHandler DataPlot1.MouseMove, AddressOf DataPlot1_MouseMove
         ' The lists are filled only while ChanSel1 holds at most one entry, so loading the form
         ' again does not append a second copy.
         If ChanSel1.Items.Count <= 1 Then

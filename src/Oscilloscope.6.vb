@@ -225,10 +225,9 @@ Partial Public Class Oscilloscope
 
 
     ''' <summary>
-    ''' Despite its name, this handles KeyPress, not TextChanged. Nothing is stored while typing; a
-    ''' limit is taken only when Enter is pressed in that box.
+    ''' Nothing is stored while typing; a limit is taken only when Enter is pressed in that box.
     ''' </summary>
-    Private Sub Chmaxmin_TextChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Chmax1.KeyPress, Chmax2.KeyPress,
+    Private Sub Chmaxmin_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Chmax1.KeyPress, Chmax2.KeyPress,
         Chmax3.KeyPress, Chmax4.KeyPress, Chmin1.KeyPress, Chmin2.KeyPress, Chmin3.KeyPress, Chmin4.KeyPress
 
         If e.KeyChar = ChrW(Keys.Return) Then

@@ -18,7 +18,7 @@ Partial Public Class Oscilloscope
 
                 If TrackerSel.SelectedIndex = 0 Then
                     TrackerON = False
-                    RemoveHandler DataPlot1.MouseMove, AddressOf DataPlot1_Click
+                    RemoveHandler DataPlot1.MouseMove, AddressOf DataPlot1_MouseMove
 
                     ' The lines are touched only when they exist. Setting IsFirstTrack makes the
                     ' next tracked move create a fresh pair.
@@ -77,14 +77,14 @@ Partial Public Class Oscilloscope
                         End If
 
                         TrackerON = True
-                        AddHandler DataPlot1.MouseMove, AddressOf DataPlot1_Click
+                        AddHandler DataPlot1.MouseMove, AddressOf DataPlot1_MouseMove
                     End If
 
                     ChSelected = TrackerSel.SelectedIndex
                 End If
             Else
                 TrackerON = False
-                RemoveHandler DataPlot1.MouseMove, AddressOf DataPlot1_Click
+                RemoveHandler DataPlot1.MouseMove, AddressOf DataPlot1_MouseMove
                 ' LineY is still Nothing if no track has run yet.
                 If LineY IsNot Nothing Then
                     LineY.LineColor = Color.Transparent
@@ -121,7 +121,7 @@ Partial Public Class Oscilloscope
         End If
     End Sub
 
-    Private Sub DataPlot1_Click(sender As Object, e As EventArgs) Handles DataPlot1.MouseMove
+    Private Sub DataPlot1_MouseMove(sender As Object, e As EventArgs) Handles DataPlot1.MouseMove
         ' x is read on the plot's first axes for every channel. y1 is used only to place the lines
         ' when they are created.
         Dim x1 As Double = DataPlot1.GetMouseCoordinates(0, 0).Item1
