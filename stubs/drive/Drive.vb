@@ -166,7 +166,7 @@ Public Class Drive
         Return (HR(ch \ 2) >> If(ch Mod 2 = 0, 0, 8)) And &HFF
     End Function
 
-    ' One oscilloscope sample for a source code (Oscilloscope.6.vb SetOscilloscopeValue).
+    ' One oscilloscope sample for a source code (Oscilloscope.ChannelSettings.vb SetOscilloscopeValue).
     Private Function Sample(code As Integer, irmsA As Double) As Double
         Dim th = (Pos / INC * POLES * 2 * Math.PI) Mod (2 * Math.PI), k = 2 * Math.PI / 3
         Dim ipk = irmsA * Math.Sqrt(2), vdc = U32(IR, IR_DCL) / 1000.0, m = Math.Min(1, Math.Abs(Vel) / MAXRPM)
