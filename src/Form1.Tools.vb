@@ -88,7 +88,7 @@ Partial Public Class Form1
         For i = 0 To CompareCounter - 2
             ' Rows without a name match are skipped, so their result stays Nothing and they never
             ' show up as different.
-            If DataConfront(0, i) Is Nothing = False Then
+            If DataConfront(VER, i) Is Nothing = False Then
                 Dim tempDataElementsConfig1() As String = Split(DataConfront(VER, i), "|")              'Splitting in two components
                 Dim tempDataElementsConfig2() As String = Split(DataConfront(VER + 1, i), "|")          'Splitting in two components
                 Dim v1b As String = LCase(Trim(tempDataElementsConfig1(0)))                             'Name of the first parameter in lowercase and without whitespaces
@@ -106,7 +106,7 @@ Partial Public Class Form1
                 Dim v2value As String = tempDataElementsConfig2(1)
                 v2value = v2value.Replace(".", DecimalSeparator).Replace(",", DecimalSeparator)
                 Dim InputRegEditFlag As Boolean = False
-                Dim tempDataElements() As String = Split(DataConfront(0, i), " | ")                         'Splitting in the path of the TMC file
+                Dim tempDataElements() As String = Split(DataConfront(VER, i), " | ")                         'Splitting in the path of the TMC file
                 ' The row index i is used directly as the CAN_OBJECTS index, and only up to 260.
                 If i <= 260 Then
                     If CAN_OBJECTS(i).Register = "Input" Then
