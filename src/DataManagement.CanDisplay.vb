@@ -5,9 +5,9 @@ Partial Module DataManagement
     ''' run on the UI thread.
     ''' </summary>
     Public Sub CANDisplay()
-        Dim ErrorCode As String = "", DataT As String, Timeval As String, Address As String, DataLenght As String, ValueofCH As String
+        Dim ErrorCode As String = "", DataT As String, Timeval As String, Address As String, DataLength As String, ValueofCH As String
 
-        Dim LenghtAdd As Integer
+        Dim FoundNodeId As Integer
         Dim stringa As String, stringaHex As String
         stringa = ""
         stringaHex = ""
@@ -55,9 +55,9 @@ Partial Module DataManagement
 
                         ' After the "t" is removed, the layout is 3 characters of identifier
                         ' (Timeval), 1 length digit, then 16 data characters. For
-                        ' "5818431810020A000000", Timeval is "581", DataLenght is "8", Address is
+                        ' "5818431810020A000000", Timeval is "581", DataLength is "8", Address is
                         ' "43181002" and ValueofCH is "0A000000".
-                        DataLenght = Mid(STR, 4, 1)
+                        DataLength = Mid(STR, 4, 1)
                         Address = Mid(STR, 5, 8)
                         ValueofCH = Mid(STR, 13, 8)
                         Timeval = Mid(STR, 1, 3)
@@ -69,13 +69,13 @@ Partial Module DataManagement
                             ' The array grows by one slot per hit, and the new number goes in the
                             ' last slot.
                             ReDim Preserve Form1.AddressArchives(Form1.AddressArchives.Length)
-                            LenghtAdd = Convert.ToInt32(Timeval, 16) - &H580
-                            Form1.AddressArchives(Form1.AddressArchives.Length - 1) = LenghtAdd
+                            FoundNodeId = Convert.ToInt32(Timeval, 16) - &H580
+                            Form1.AddressArchives(Form1.AddressArchives.Length - 1) = FoundNodeId
                             Form1.SearchOn = False
                         End If
                         ' Every accepted frame is put in the grid before any mode handling, so
                         ' frames consumed by the oscilloscope branch are still logged.
-                        GridFormat_CAN("RX", Timeval, DataLenght, Address, ValueofCH, CStr(Date.Now()))
+                        GridFormat_CAN("RX", Timeval, DataLength, Address, ValueofCH, CStr(Date.Now()))
 
                         If Form1.OscilloOn = True Then
                             ' RXArray is cleared here because each matching branch below exits the

@@ -515,17 +515,17 @@ Partial Module DataManagement
                         If chunkArr(1) & chunkArr(2) = "2B0E" Then
 
                             Dim FirmwareVersion As String = ""
-                            For lenghtdecode As Integer = 0 To chunkArr.Length - 1
+                            For ByteIndex As Integer = 0 To chunkArr.Length - 1
                                 ' The first 2E byte, the ASCII dot, marks the version. The text is
                                 ' built from the byte before it and the two bytes after it. If the
                                 ' dot sits one slot from the end, reading the second byte throws,
                                 ' and the fallback puts 0 before the single byte after the dot.
                                 ' With no 2E byte the label is cleared.
-                                If chunkArr(lenghtdecode) = "2E" Then
+                                If chunkArr(ByteIndex) = "2E" Then
                                     Try
-                                        FirmwareVersion = hex2ascii(chunkArr(lenghtdecode - 1)) & "." & hex2ascii(chunkArr(lenghtdecode + 1)) & hex2ascii(chunkArr(lenghtdecode + 2))
+                                        FirmwareVersion = hex2ascii(chunkArr(ByteIndex - 1)) & "." & hex2ascii(chunkArr(ByteIndex + 1)) & hex2ascii(chunkArr(ByteIndex + 2))
                                     Catch ex As Exception
-                                        FirmwareVersion = hex2ascii(chunkArr(lenghtdecode - 1)) & ".0" & hex2ascii(chunkArr(lenghtdecode + 1))
+                                        FirmwareVersion = hex2ascii(chunkArr(ByteIndex - 1)) & ".0" & hex2ascii(chunkArr(ByteIndex + 1))
                                     End Try
 
 

@@ -253,19 +253,19 @@ Partial Public Class Oscilloscope
             End If
         End If
     End Sub
-    Public Function ResizeLoop(Root As Object, scalefactorWidth As Integer, scalefactorHeigth As Integer)
+    Public Function ResizeLoop(Root As Object, scalefactorWidth As Integer, scalefactorHeight As Integer)
         For Each Controll In Root.Controls
             ' Panel1 and its children are never scaled. Nested controls keep their X position and
             ' only their Y is scaled.
             If Controll.name <> "Panel1" Then
                 If Controll.controls.Count > 0 Then
-                    ResizeLoop(Controll, scalefactorWidth, scalefactorHeigth)
+                    ResizeLoop(Controll, scalefactorWidth, scalefactorHeight)
                 End If
                 ' The / operator divides as Double, and the result is rounded when stored back. A
                 ' height of 30 at 150 becomes 45.
-                Controll.Height = Controll.Height * scalefactorHeigth / 100
+                Controll.Height = Controll.Height * scalefactorHeight / 100
                 Controll.Width = Controll.Width * scalefactorWidth / 100
-                Controll.Location = New Point(Controll.Location.X, Controll.Location.Y * scalefactorHeigth / 100)
+                Controll.Location = New Point(Controll.Location.X, Controll.Location.Y * scalefactorHeight / 100)
             End If
         Next Controll
     End Function

@@ -61,7 +61,7 @@ Partial Module ParameterLibrary
 
         Public Name As String
         Public Type As Datatype
-        Public Lenght As Byte
+        Public Length As Byte
         Public BitHL As String
         Public Index As UShort
         Public SubIndex As Byte

@@ -282,7 +282,7 @@ Partial Module ParameterLibrary
         obj.Mode = mode
         obj.Register = register
         obj.Type = type
-        obj.Lenght = If(type <= U8, 1, If(type <= U16, 2, 4))
+        obj.Length = If(type <= U8, 1, If(type <= U16, 2, 4))
         obj.BitHL = bitHL
         obj.Index = index
         obj.SubIndex = subIndex

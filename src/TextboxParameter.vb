@@ -232,15 +232,15 @@ Public Class TextboxParameter
             If sender.parent.name = "DigitalInputBytes" Then
                 ' Text that does not convert to an integer leaves the indicators as they are. Only
                 ' the low 8 bits are used.
-                Dim bateO As Integer
+                Dim InputBits As Integer
                 Try
-                    bateO = CType(sender.text, Integer)
+                    InputBits = CType(sender.text, Integer)
                 Catch ex As InvalidCastException
                     Exit Sub
                 End Try
 
                 '1 0 0 0 0 0 0 0
-                If (bateO And 1) = 1 Then
+                If (InputBits And 1) = 1 Then
                     TextBox = Form1.SearchObj("DI1", "StatePane")
                     TextBox.Value(TextBox, 1)
                 Else
@@ -249,7 +249,7 @@ Public Class TextboxParameter
                 End If
 
                 '0 1 0 0 0 0 0 0
-                If (bateO And 2) = 2 Then
+                If (InputBits And 2) = 2 Then
                     TextBox = Form1.SearchObj("DI2", "StatePane")
                     TextBox.Value(TextBox, 1)
                 Else
@@ -258,7 +258,7 @@ Public Class TextboxParameter
                 End If
 
                 '0 0 1 0 0 0 0 0
-                If (bateO And 4) = 4 Then
+                If (InputBits And 4) = 4 Then
                     TextBox = Form1.SearchObj("DI3", "StatePane")
                     TextBox.Value(TextBox, 1)
                 Else
@@ -267,7 +267,7 @@ Public Class TextboxParameter
                 End If
 
                 '0 0 0 1 0 0 0 0
-                If (bateO And 8) = 8 Then
+                If (InputBits And 8) = 8 Then
                     TextBox = Form1.SearchObj("DI4", "StatePane")
                     TextBox.Value(TextBox, 1)
                 Else
@@ -276,7 +276,7 @@ Public Class TextboxParameter
                 End If
 
                 '0 0 0 0 1 0 0 0
-                If (bateO And 16) = 16 Then
+                If (InputBits And 16) = 16 Then
                     TextBox = Form1.SearchObj("DI5", "StatePane")
                     TextBox.Value(TextBox, 1)
                 Else
@@ -285,7 +285,7 @@ Public Class TextboxParameter
                 End If
 
                 '0 0 0 0 0 1 0 0
-                If (bateO And 32) = 32 Then
+                If (InputBits And 32) = 32 Then
                     TextBox = Form1.SearchObj("DI6", "StatePane")
                     TextBox.Value(TextBox, 1)
                 Else
@@ -294,7 +294,7 @@ Public Class TextboxParameter
                 End If
 
                 '0 0 0 0 0 0 1 0
-                If (bateO And 64) = 64 Then
+                If (InputBits And 64) = 64 Then
                     TextBox = Form1.SearchObj("DI7", "StatePane")
                     TextBox.Value(TextBox, 1)
                 Else
@@ -303,7 +303,7 @@ Public Class TextboxParameter
                 End If
 
                 '0 0 0 0 0 0 0 1
-                If (bateO And 128) = 128 Then
+                If (InputBits And 128) = 128 Then
                     TextBox = Form1.SearchObj("DI8", "StatePane")
                     TextBox.Value(TextBox, 1)
                 Else
