@@ -26,7 +26,7 @@ Partial Module DataManagement
                 ' This group uses weights 1 to 512 and 2048 to 32768. The largest possible result
                 ' is 65535 - 1024 = 64511.
                 Case "2018"
-                    Dim currentCoilPara As New CoilParameter()
+                    Dim currentCoilPara As CoilParameter
                     ' The scan starts at index 1, so the pane at index 0 never contributes. An
                     ' empty array gives the range 1 To -1 and the loop does not run. If no pane
                     ' carries the name, the bit stays clear. Every block below follows this same
@@ -256,7 +256,7 @@ Partial Module DataManagement
                 ' This group uses weights 1 to 4096, 16384 and 32768. The largest possible result
                 ' is 65535 - 8192 = 57343.
                 Case "2019"
-                    Dim currentCoilPara As New CoilParameter()
+                    Dim currentCoilPara As CoilParameter
                     For i As Integer = 1 To Form1.CoilParametersPanes.Length - 1
 
                         currentCoilPara = Form1.CoilParametersPanes(i)
@@ -471,7 +471,7 @@ Partial Module DataManagement
                     Next
                 ' Only weights 1 to 512 are used here, so the result is at most 1023.
                 Case "201B"
-                    Dim currentCoilPara As New CoilParameter()
+                    Dim currentCoilPara As CoilParameter
                     For i As Integer = 1 To Form1.CoilParametersPanes.Length - 1
 
                         currentCoilPara = Form1.CoilParametersPanes(i)
@@ -619,7 +619,7 @@ Partial Module DataManagement
             Return Valueoutput
 
         ElseIf Form1.ConnModbus Then
-            Dim currentCoilPara As New CoilParameter()
+            Dim currentCoilPara As CoilParameter
             Dim builder As String = ""
             ' Panes 0 to 2 are left out here, while the CAN scan starts at index 1. Values are
             ' appended in pane order with no separator, so the values 1, 0, 1 give "101". A

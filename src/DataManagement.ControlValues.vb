@@ -12,7 +12,7 @@ Partial Module DataManagement
     Public Function GetfromControl(ByVal name As String, ByVal mode As String)
         Dim value = ""
         If mode = "Norm" Then
-            Dim k As New TextboxParameter
+            Dim k As TextboxParameter
 
             For i = 1 To Form1.TextboxParametersPanes.Length - 1
                 k = Form1.TextboxParametersPanes(i)
@@ -24,7 +24,7 @@ Partial Module DataManagement
                 End If
             Next
         ElseIf mode = "Coil" Then
-            Dim k As New CoilParameter
+            Dim k As CoilParameter
 
             For i = 1 To Form1.CoilParametersPanes.Length - 1
 
@@ -41,7 +41,7 @@ Partial Module DataManagement
 
         ElseIf mode = "Combo" Then
 
-            Dim k As New ComboParameter
+            Dim k As ComboParameter
 
             For i = 1 To Form1.ComboParametersPanes.Length - 1
 
@@ -104,7 +104,7 @@ Partial Module DataManagement
 
         If mode = "Norm" Then
 
-            Dim k As New TextboxParameter
+            Dim k As TextboxParameter
 
             For i = 1 To Form1.TextboxParametersPanes.Length
 
@@ -169,7 +169,7 @@ Partial Module DataManagement
                     End If
 
                 Else
-                    Dim k As New CoilParameter
+                    Dim k As CoilParameter
 
                     For i = 1 To Form1.CoilParametersPanes.Length
 
@@ -188,7 +188,7 @@ Partial Module DataManagement
 
                 End If
             ElseIf Form1.ConnModbus = True Then
-                Dim k As New CoilParameter
+                Dim k As CoilParameter
 
                 For i = 1 To Form1.CoilParametersPanes.Length - 1
 
@@ -215,7 +215,7 @@ Partial Module DataManagement
 
         ElseIf mode = "Combo" Then
             'In comboparameter treatment is similar to coil
-            Dim k As New ComboParameter
+            Dim k As ComboParameter
 
             For i = 1 To Form1.ComboParametersPanes.Length - 1
 

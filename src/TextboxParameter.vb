@@ -149,7 +149,6 @@ Public Class TextboxParameter
         Dim Errcode As String() =
         {"PErrorCode1", "PErrorCode2", "PErrorCode3", "PErrorCode4", "PErrorCode5", "PErrorCode6", "PErrorCode7", "PErrorCode8"}
         Dim TextBox As Object = New TextboxParameter
-        Dim cmd As New TextboxParameter
 
         ' sender is Valuebox, so sender.parent.name is the Name given to this control instance.
         ' Copies to the main screen and the control panel are chosen by that name.
