@@ -461,7 +461,7 @@ Partial Module DataManagement
                             Form1.ChangeBaudPhaseCAN += 1
 
                         ElseIf timeco = "" And (Form1.ChangeBaudPhaseCAN = 3 Or Form1.ChangeBaudPhaseCAN = 6) Then
-                            If CType(Payload, Integer) = Form1.BaudNewSetted Then
+                            If Convert.ToInt32(Payload, 16) = Form1.BaudNewSetted Then
                                 Form1.NewBaudAssigned = True
                                 Form1.BaudAssOkPhase = True
 
@@ -489,7 +489,7 @@ Partial Module DataManagement
                             Form1.ChangeAddrPhaseCAN += 1
 
                         ElseIf timeco = "" And (Form1.ChangeAddrPhaseCAN = 3 Or Form1.ChangeAddrPhaseCAN = 6) Then
-                            If CType(Payload, Integer) = Form1.AddressNewSetted Then
+                            If Convert.ToInt32(Payload, 16) = Form1.AddressNewSetted Then
                                 Form1.NewAddressAssigned = True
                                 Form1.AddressAssOkPhase = True
 

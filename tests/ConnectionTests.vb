@@ -71,13 +71,13 @@ Public Class ConnectionTests
     <Fact>
     Public Sub ModbusNodeIdChangeEndsWithTheDriveAnsweringAtTheNewId()
         Try
-            ChangeNodeIdOverModbus(1, 7)
+            ChangeNodeIdOverModbus(1, 12)
             Run(Sub()
                     Assert.True(Main.ConnModbus)
                     Assert.Equal("42", Main.Nstart.Text)
                 End Sub)
         Finally
-            ChangeNodeIdOverModbus(7, 1)
+            ChangeNodeIdOverModbus(12, 1)
         End Try
     End Sub
 
