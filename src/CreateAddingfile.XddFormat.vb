@@ -94,7 +94,9 @@ Partial Public Module CreateAddingfile
                     it = idx
                     Dim val1 = 0
                     Do
-                        If IndexList(idx) = IndexList(it) Then
+                        ' Past the end of IndexList counts as another index, so the last run is
+                        ' recorded too.
+                        If it < IndexList.Length AndAlso IndexList(idx) = IndexList(it) Then
                             val1 += 1
                             it += 1
                         Else
@@ -108,7 +110,7 @@ Partial Public Module CreateAddingfile
                             idx += (val1 - 1)
                             Exit Do
                         End If
-                    Loop While it < 251
+                    Loop
                 Next
 
                 Dim str, snd As String
@@ -131,9 +133,10 @@ Partial Public Module CreateAddingfile
                 ReDim Preserve Index(x1 - 1)
 
                 x = 1 : x1 = 0
-                ' This expands Index(1) up to Index(Length - 2); Index(0) and the last distinct
-                ' index are not expanded here.
-                Do Until x = Index.Length - 1
+                ' This expands Index(1) up to the last distinct index. Index(0) is not expanded:
+                ' Hex turns index 0, the objects with no CANopen object, into "0", which sorts
+                ' first.
+                Do Until x = Index.Length
                     Dim strval(2) As String
                     strval = Split(Index(x), ",", 2, CompareMethod.Text)
                     snd = strval(0)
@@ -188,14 +191,14 @@ Partial Public Module CreateAddingfile
                     Dim ty1, ty As String
                     ty1 = bef(0)
                     ty = bef(1)
-                    ' Padding to two characters turns subindex 5 into "05", which equals "0"
-                    ' followed by the decimal subindex in the match below. The padded value is
-                    ' also the suffix of the uniqueID.
+                    ' Padding to two characters turns subindex 5 into "05", whose number the
+                    ' match below compares with the subindex. The padded value is also the
+                    ' suffix of the uniqueID.
                     If str.Length = 1 Then str = "0" & str
                     If sync(1).Length = 1 Then sync(1) = "0" & sync(1)
                     If ty.Length = 1 Then ty = 0 & ty
                     For Each Objek In ParameterLibrary.CAN_OBJECTS
-                        If snd = Hex(Objek.Index) And str = "0" & Objek.SubIndex Then
+                        If snd = Hex(Objek.Index) And CInt(str) = Objek.SubIndex Then
                             ' This branch handles the first subentry of an index that has more
                             ' subentries. It writes an empty index-level parameter
                             ' UID_PARAM_<index> first, then UID_PARAM_<index><sub>, for example
@@ -336,12 +339,9 @@ Partial Public Module CreateAddingfile
                                 Else
                                 End If
 
-                            ElseIf snd = ty1 And snd = sync(0) Then
-                                ' This branch handles a middle subentry, with the same index
-                                ' before and after it, and writes only UID_PARAM_<index><sub>. A
-                                ' subentry whose previous entry has the same index but whose next
-                                ' entry has another index matches none of the three branches, so
-                                ' nothing is written for it.
+                            ElseIf snd = ty1 Then
+                                ' This branch handles a later subentry, with the same index
+                                ' before it, and writes only UID_PARAM_<index><sub>.
                                 Fil = Fil & vbTab & vbTab & vbTab & vbTab & vbTab & "<parameter uniqueID=""UID_PARAM_" & snd & str & """ access=""" & AccessType(Objek.Register) & """" & ">" & vbCrLf
                                 Fil = Fil & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "<label lang=""en"">" & Objek.Name & "</label>" & vbCrLf
                                 Fil = Fil & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "<description lang=""en"" />" & vbCrLf
@@ -423,7 +423,7 @@ Partial Public Module CreateAddingfile
                 Fil = Fil & vbTab & vbTab & vbTab & vbTab & "<ProfileTechnology>CANopen</ProfileTechnology>" & vbCrLf
                 Fil = Fil & vbTab & vbTab & vbTab & "</ISO15745Reference>" & vbCrLf
                 Fil = Fil & vbTab & vbTab & "</ProfileHeader>" & vbCrLf
-                Fil = Fil & vbTab & vbTab & "<ProfileBody xsi:type=""ProfileBody_Device_CANopen"" formatName=""CANopen"" formatVersion=""1.0"" fileName=""" & "" & """ fileCreator=""" & "" & """ fileCreationDate=""2021-04-08"" fileCreationTime=""16:04"" fileModificationDate=""2021-12-10"" fileModificationTime=""16:04"" fileModifiedBy=""" & "" & """ fileVersion=""0"" supportedLanguages=""en"">" & vbCrLf
+                Fil = Fil & vbTab & vbTab & "<ProfileBody xsi:type=""ProfileBody_CommunicationNetwork_CANopen"" formatName=""CANopen"" formatVersion=""1.0"" fileName=""" & "" & """ fileCreator=""" & "" & """ fileCreationDate=""2021-04-08"" fileCreationTime=""16:04"" fileModificationDate=""2021-12-10"" fileModificationTime=""16:04"" fileModifiedBy=""" & "" & """ fileVersion=""0"" supportedLanguages=""en"">" & vbCrLf
 
             Case 3
                 ' Part 3 repeats the sorting and grouping of part 1 on its own arrays, so both
@@ -458,10 +458,7 @@ Partial Public Module CreateAddingfile
                     it = n
                     Dim val1 = 0
                     Do
-                        ' The run count stops one slot before the end of IndexList, so a run that
-                        ' reaches the last entry gets no idx entry.
-                        If n >= ParameterLibrary.CAN_OBJECTS.Length - 1 Then Exit Do
-                        If IndexList(n) = IndexList(it) Then
+                        If it < IndexList.Length AndAlso IndexList(n) = IndexList(it) Then
                             val1 += 1
                             it += 1
                         Else
@@ -469,7 +466,7 @@ Partial Public Module CreateAddingfile
                             n += (val1 - 1)
                             Exit Do
                         End If
-                    Loop Until it = 251
+                    Loop
                 Next
 
                 Dim str, snd As String
@@ -488,15 +485,15 @@ Partial Public Module CreateAddingfile
                 ReDim Preserve idx(x1 - 1)
 
                 x = 1 : x1 = 0
-                ' As in part 1, idx(0) and the last distinct index are not expanded.
-                Do Until x = idx.Length - 1
+                ' As in part 1, idx(0), the index 0 group, is not expanded.
+                Do Until x = idx.Length
                     Dim strval(2) As String
                     strval = Split(idx(x), ",", 2, CompareMethod.Text)
                     snd = strval(0)
                     str = strval(1)
                     For Each Objek In ParameterLibrary.CAN_OBJECTS
                         If snd = Hex(Objek.Index) Then
-                            val(x1) = snd & "," & Objek.SubIndex
+                            val(x1) = snd & "," & Hex(Objek.SubIndex)
                             x1 += 1
                         End If
                     Next
@@ -518,18 +515,17 @@ Partial Public Module CreateAddingfile
                 Dim sync, sync1 As String
                 x = 0
                 Dim OneTime As Boolean = False
-                ' Each step reads the entry after it, so the loop ends at the second-to-last
-                ' entry.
-                For cnt = 0 To val.Length - 2
+                ' Each step reads the entry after it, and the last entry gets "0,0" as its next
+                ' entry, as in part 1.
+                For cnt = 0 To val.Length - 1
                     obt = Split(val(x), ",", 2, CompareMethod.Text)
-                    land = Split(val(x + 1), ",", 2, CompareMethod.Text)
+                    land = Split(If(x + 1 < val.Length, val(x + 1), "0,0"), ",", 2, CompareMethod.Text)
                     sync = land(0)
                     sync1 = land(1)
                     snd = obt(0)
                     str = obt(1)
                     For Each Objek1 In ParameterLibrary.CAN_OBJECTS
-                        ' Here the subindex is matched against its hex text, while val holds it as
-                        ' decimal text.
+                        ' val holds the subindex as hex text, as it is matched here.
                         If snd = Hex(Objek1.Index) And str = Hex(Objek1.SubIndex) Then
                             ' If the next entry has the same index but another subindex, this
                             ' object continues. space stays True while a CANopenObject element is

@@ -95,14 +95,27 @@ Public Class FileJobTests
     End Sub
 
     <Fact>
-    Public Sub XddExportIsWellFormedXml()
+    Public Sub XddExportIsWellFormedXmlHoldingEveryTableObject()
         Dim Xdd = Path.Combine(Folder, "drive.xdd")
         Run(Sub()
                 AnswerFileDialogs(Xdd)
                 Click(Main.CreateXdd)
             End Sub)
         Dim Document = XDocument.Load(Xdd)
-        Assert.NotEmpty(Document.Descendants().Where(Function(Element) Element.Name.LocalName = "CANopenObject"))
+        Dim Named = Function(Name As String) Document.Descendants().Where(Function(Element) Element.Name.LocalName = Name)
+        Assert.Equal({"ProfileBody_Device_CANopen", "ProfileBody_CommunicationNetwork_CANopen"}, Named("ProfileBody").Select(Function(Body) Body.Attribute(XName.Get("type", "http://www.w3.org/2001/XMLSchema-instance")).Value))
+        ' Each table object is a parameter, named by its index and, where the index has more
+        ' entries, its two-digit subindex, and a subobject of its index.
+        Dim Parameters = Named("parameter").Select(Function(Element) Element.Attribute("uniqueID").Value).ToList()
+        Dim SubObjects = Named("CANopenSubObject").Select(Function(Element) Element.Parent.Attribute("index").Value & " " & Element.Attribute("subIndex").Value).ToList()
+        Dim Objects = ParameterLibrary.CAN_OBJECTS.Cast(Of ParameterLibrary.CAN_Obj).Where(Function(Obj) Obj.Index <> 0).ToList()
+        Dim Missing As New List(Of String)
+        For Each Obj In Objects
+            Dim Lone = Objects.Where(Function(Entry) Entry.Index = Obj.Index).Count() = 1
+            If Not Parameters.Contains("UID_PARAM_" & Hex(Obj.Index) & If(Lone, "", Obj.SubIndex.ToString("00"))) Then Missing.Add("parameter " & Obj.Name)
+            If Not SubObjects.Contains(Hex(Obj.Index) & " 0x" & Hex(Obj.SubIndex).PadLeft(2, "0"c)) Then Missing.Add("subobject " & Obj.Name)
+        Next
+        Assert.Empty(Missing)
     End Sub
 
     <Fact>
